@@ -1,0 +1,9 @@
+Namespace Microsoft.VisualBasic
+    ''' <summary>
+    ''' Holds no members; creating an instance does nothing else.
+    ''' </summary>
+    Friend Class PowerPacks
+        Public Sub New()
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,52 @@
+Partial Class frmGraphical
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuAddCommentO1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuAddCommentO2 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuAddCommentDCancel As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCourtView As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCourtSideOn As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCourtEndOn As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCancelComment As System.Windows.Forms.MenuItem
+    Friend WithEvents cxmReturnIn As System.Windows.Forms.ContextMenu
+    Friend WithEvents mnuReturnWinner As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuReturnForcingError As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuReturnPassingShot As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuReturnNetCord As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuReturnCancel As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuReturnIn As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuBW As System.Windows.Forms.MenuItem
+    Friend WithEvents imgServer As System.Windows.Forms.PictureBox
+    Friend WithEvents tmrDefaultMnu As Timer
+    Friend WithEvents tmrFlash As Timer
+    Friend WithEvents mnuReturnVolleyed As MenuItem
+    Friend WithEvents mnuStartTieBreak As MenuItem
+    Friend WithEvents mnu7Point As MenuItem
+    Friend WithEvents mnu10Point As MenuItem
+    Friend WithEvents pnlCommentary As Panel
+    Friend WithEvents MenuItem2 As MenuItem
+    Friend WithEvents lblClose As Label
+    Friend WithEvents lblCommentary As Label
+    Friend WithEvents tmrCommentary As Timer
+    Friend WithEvents mnuReShowCommentary As MenuItem
+    Friend WithEvents mnuAddCustomStat As MenuItem
+    Friend WithEvents pnlAddCustomStat As Panel
+    Friend WithEvents Label2 As Label
+    Friend WithEvents btnCancelCustomStat As Button
+    Friend WithEvents cmdAddCustomStat As Button
+    Friend WithEvents txtCustomStat As TextBox
+    Friend WithEvents comCustomStat As ComboBox
+    Friend WithEvents mnuAddCommentTD As MenuItem
+    Friend WithEvents mnuAddCommentOD As MenuItem
+    Friend WithEvents mnuMissedNotKnown As MenuItem
+    Friend WithEvents MenuItem6 As MenuItem
+    Friend WithEvents mnuMissedGame As MenuItem
+    Friend WithEvents mnuMissedGameT As MenuItem
+    Friend WithEvents mnuMissedGameO As MenuItem
+    Friend WithEvents MenuItem8 As MenuItem
+    Friend WithEvents mnuSettings As MenuItem
+    Friend WithEvents MenuItem3 As MenuItem
+    Friend WithEvents mnuOutPressing As MenuItem
+    Friend WithEvents mnuNetPressing As MenuItem
+End Class

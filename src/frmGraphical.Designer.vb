@@ -1,0 +1,52 @@
+Partial Class frmGraphical
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuServeIn As System.Windows.Forms.MenuItem
+    Friend WithEvents pnlAddComment As System.Windows.Forms.Panel
+    Friend WithEvents cmdAddComment As System.Windows.Forms.Button
+    Friend WithEvents txtComment As System.Windows.Forms.TextBox
+    Friend WithEvents comComment As System.Windows.Forms.ComboBox
+    Friend WithEvents mnuAddComment As System.Windows.Forms.MenuItem
+    Friend WithEvents cxmAddComment As System.Windows.Forms.ContextMenu
+    Friend WithEvents mnuAddCommentT As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuAddCommentO As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuChangeServeCourt As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuMissedServe As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuMissedPoint As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuSwitch As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOutPass As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuNetPass As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuPutAway As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuOptions As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuChangeColor As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuTextColor As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuTextWhite As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuTextBlack As System.Windows.Forms.MenuItem
+    Friend WithEvents btnCancelComment As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cxmPlayer As System.Windows.Forms.ContextMenu
+    Friend WithEvents mnuPlayer1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuPlayer2 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuPlayerCancel As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuSwitchServer As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuChangeServer As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuT1Serving As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuT2Serving As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuO1Serving As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuO2Serving As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuLineColour As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuLineWhite As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuLineBlack As System.Windows.Forms.MenuItem
+    Friend WithEvents cxmShotType2 As System.Windows.Forms.ContextMenu
+    Friend WithEvents mnuDrive As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuSlice As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuVolley As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuSmash As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuLob As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuDropShot As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuHalfVolley As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuShot2Cancel As System.Windows.Forms.MenuItem
+    Friend WithEvents cxmAddCommentDoubles As System.Windows.Forms.ContextMenu
+    Friend WithEvents mnuAddCommentT1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuAddCommentT2 As System.Windows.Forms.MenuItem
+End Class

@@ -1,0 +1,67 @@
+Partial Class frmShotAnalyse
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Friend WithEvents lblFHDrive As System.Windows.Forms.Label
+	Friend WithEvents lblFHSlice As System.Windows.Forms.Label
+	Friend WithEvents lblFHVolley As System.Windows.Forms.Label
+	Friend WithEvents lblFHSmash As System.Windows.Forms.Label
+	Friend WithEvents lblFHLob As System.Windows.Forms.Label
+	Friend WithEvents lblFHDropShot As System.Windows.Forms.Label
+	Friend WithEvents lblFHHalfVolley As System.Windows.Forms.Label
+	Friend WithEvents lblBHSlice As System.Windows.Forms.Label
+	Friend WithEvents lblBHDrive As System.Windows.Forms.Label
+	Friend WithEvents lblBHHalfVolley As System.Windows.Forms.Label
+	Friend WithEvents lblBHDropShot As System.Windows.Forms.Label
+	Friend WithEvents lblBHLob As System.Windows.Forms.Label
+	Friend WithEvents lblBHSmash As System.Windows.Forms.Label
+	Friend WithEvents lblBHVolley As System.Windows.Forms.Label
+	Friend WithEvents pnlPlayerFilterDoubles As System.Windows.Forms.Panel
+    Friend WithEvents chkPlayerT2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPlayerT1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents chkPlayerO2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPlayerO1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPlayerO As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPlayerT As System.Windows.Forms.CheckBox
+    Friend WithEvents btnApplyPlayerFilterDbls As System.Windows.Forms.Button
+    Friend WithEvents lblPlayerT1 As System.Windows.Forms.Label
+    Friend WithEvents lblPlayerO1 As System.Windows.Forms.Label
+    Friend WithEvents lblPlayerT2 As System.Windows.Forms.Label
+    Friend WithEvents lblPlayerO2 As System.Windows.Forms.Label
+    Friend WithEvents lblSets As System.Windows.Forms.Label
+    Friend WithEvents chkFirstReturnDu As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSecondReturnDu As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFirstReturnAd As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSecondReturnAd As System.Windows.Forms.CheckBox
+    Friend WithEvents lblFirstReturnDu As System.Windows.Forms.Label
+    Friend WithEvents lblSecondReturnDu As System.Windows.Forms.Label
+    Friend WithEvents lblFirstReturnAd As System.Windows.Forms.Label
+    Friend WithEvents lblSecondReturnAd As System.Windows.Forms.Label
+    Friend WithEvents pnlLine As System.Windows.Forms.Panel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents chk0000 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnApplyGameScoreFilter As System.Windows.Forms.Button
+    Friend WithEvents mnuGameScoreFilter As System.Windows.Forms.MenuItem
+    Friend WithEvents pnlGameScoreFilter As System.Windows.Forms.Panel
+    Friend WithEvents chk1500 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk3000 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk4000 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk0015 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkA40 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk40A As System.Windows.Forms.CheckBox
+    Friend WithEvents chk4040 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk4030 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk4015 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk3040 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk3030 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk3015 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk1540 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk1530 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk1515 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk0040 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk0030 As System.Windows.Forms.CheckBox
+    Friend WithEvents comGameScoreFilter As System.Windows.Forms.ComboBox
+	Friend WithEvents mnuHide As System.Windows.Forms.MenuItem
+	Friend WithEvents mnuShow As System.Windows.Forms.MenuItem
+#End Region 
+End Class
