@@ -232,9 +232,10 @@ Partial Module [Global]
             .radServingO2.Checked = False
 
             ' Both server items are removed before one is added back. Repeated calls therefore
-            ' leave exactly one of them in mnuSwitch.
-            .mnuSwitch.MenuItems.Remove(.mnuSwitchServer)
-            .mnuSwitch.MenuItems.Remove(.mnuChangeServer)
+            ' leave exactly one of them in mnuSwitch. Mono throws on removing an item that isn't
+            ' there, so only a present item is removed.
+            If .mnuSwitch.MenuItems.Contains(.mnuSwitchServer) Then .mnuSwitch.MenuItems.Remove(.mnuSwitchServer)
+            If .mnuSwitch.MenuItems.Contains(.mnuChangeServer) Then .mnuSwitch.MenuItems.Remove(.mnuChangeServer)
 
             If Doubles = False Then
                 .radServingT2.Hide()
@@ -377,8 +378,8 @@ Partial Module [Global]
             End If
 
             ' For any other owner value, the two edit-file entries are dropped from the autoplay
-            ' menu.
-            If OwnerVal <> "Sam Carter" Then
+            ' menu (once: Mono throws on removing an item that isn't there).
+            If OwnerVal <> "Sam Carter" AndAlso .cxmAutoPlay.MenuItems.Contains(.mnuEditMatchFile) Then
                 .cxmAutoPlay.MenuItems.Remove(.mnuEditMatchFile)
                 .cxmAutoPlay.MenuItems.Remove(.mnuEditSettingsFile)
             End If

@@ -1,4 +1,4 @@
-Module [Global]
+Partial Module [Global]
 
     Friend PlayerT As String
     Friend PlayerO As String
@@ -25,16 +25,8 @@ Module [Global]
     Friend ShowSettings As Boolean
     Friend TextFormData As String
     Friend SavedWindowState As Short
-    Friend UserClicked As Boolean
-    Friend imageAttr As Imaging.ImageAttributes
 
-    Friend CourtHeight As Short
-    Friend FormDepth As Short
-    Friend FromForm() As Form
-    Friend FromFormName() As String
 
-    Friend TextBoxFont9 As Font
-    Friend cs, cf As Single
 
     Friend Sub ColourForm(frm As Form)
 
@@ -483,7 +475,6 @@ Module [Global]
         End Try
 
     End Function
-    Private LastResourceName, LastResourceValue As String
     Public Function GetResString(ResourceName As String) As String
 
         ' Speed up as we are accessing the same resource many times

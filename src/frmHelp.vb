@@ -29,8 +29,8 @@ Public Class frmHelp
 
     Private Sub LoadText()
         Try
-            ' Line feeds become CR+LF so the TextBox shows line breaks.
-            txtHelp.Text = System.IO.File.ReadAllText(prpTextFormData).Replace(vbLf, vbCrLf)
+            ' Line feeds become CR+LF so the TextBox shows line breaks; CR+LF ones stay single.
+            txtHelp.Text = System.IO.File.ReadAllText(prpTextFormData).Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
             txtHelp.Width = ClientSize.Width - (10 * cf)
             txtHelp.Height = ClientSize.Height - txtHelp.Top - (5 * cf)
         Catch ex As Exception

@@ -1,8 +1,6 @@
 Partial Public Class frmReplay
     Inherits System.Windows.Forms.Form
 
-    Const ScaleReduceFactor As Single = 0.6F
-
     Private Sub mnuBW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBW.Click
 
         mnuBW.Checked = Not mnuBW.Checked

@@ -422,7 +422,7 @@ Public Class frmReport
                     Frm = frmShotKey
                 Case "frmHelp"
                     frmHelp = New frmHelp
-                    My.Forms.frmHelp.TextFormData = ""
+                    frmHelp.TextFormData = ""
                     LoadForm(frmHelp, True)
                     Frm = frmHelp
                 Case Else
@@ -996,6 +996,10 @@ Public Class frmReport
         End If
         ScaleForm(frmTTM, 1, cs)
         ScaleForm(frmNewMatchM, 1, cs)
+        ' The panels are disposed before the window itself, so none is left to close after it.
+        For Each frm As Form In Me.MdiChildren
+            frm.Dispose()
+        Next
         ShowReturnForm(Me, "frmReport", False)
     End Sub
 

@@ -59,6 +59,8 @@ Public Class frmReportScore
         txtSetO5.Text = frmTTM.txtSetO5.Text
         txtSetO5.ForeColor = frmTTM.txtSetO5.ForeColor
         txtSetO5.Visible = SetsPerMatch >= 5
+        ' The serve marker shows beside the server's name, as on the scoreboard.
+        If TServing Then Ball.Top = txtPlayerT.Top + (txtPlayerT.Height - Ball.Height) / 2 Else Ball.Top = txtPlayerO.Top + (txtPlayerO.Height - Ball.Height) / 2
         ' Moves focus to txtFocusHold so none of the copied name or score fields starts focused.
         txtFocusHold.Focus()
         Me.ActiveControl = txtFocusHold
@@ -82,6 +84,16 @@ Public Class frmReportScore
 
     Private Sub frmReportScore_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadFormData()
+    End Sub
+
+    Private Sub Ball_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Ball.Paint
+        ' Drawn as frmTT's serve marker: BallSize is overridden for this small control only.
+        Dim tempBallsize As Short = BallSize
+
+        BallSize = CShort(5.0F * cs * cf)
+        DrawBall(e.Graphics, "In", 0, 0, 0)
+
+        BallSize = tempBallsize
     End Sub
 
     Private Sub frmReportScore_Resize(sender As Object, e As EventArgs) Handles Me.Resize

@@ -197,7 +197,7 @@ Public Class frmReportText
                         .txtText.Text = .txtText.Text.Replace("<Match Date>", frmTTM.lblMatchDate.Text)
                         ' Keeps the last five characters of the clock label, e.g. "01:23:45" gives
                         ' "23:45".
-                        .txtText.Text = .txtText.Text.Replace("<Match Duration>", Right(frmTTM.lblTimeNow.Text, 5))
+                        .txtText.Text = .txtText.Text.Replace("<Match Duration>", Strings.Right(frmTTM.lblTimeNow.Text, 5))
                     End If
                 End If
                 If TrackingOwner <> "" Then

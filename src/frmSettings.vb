@@ -243,6 +243,7 @@ Public Class frmSettings
         ' Try ends at the first missing field.
         sa = Split(ReadSetting("Auto Tap Delay", ""), ","c)
         sa = Split(sa(0), ";")
+        txtAutoTapDelay.SelectedIndex = -1 : txtAutoTapDelay.Items.Clear()
         For n = 95 To 0 Step -5
             If (n <> 0) Then
                 txtAutoTapDelay.Items.Add(Format(n / 10, "0.0"))
@@ -275,6 +276,7 @@ Public Class frmSettings
 
         sa = Split(ReadSetting("Commentary", ""), ","c)
         sa = Split(sa(0), ";")
+        Me.txtCommentaryDelay.SelectedIndex = -1 : Me.txtCommentaryDelay.Items.Clear()
         For n = 20 To 0 Step -1
             Me.txtCommentaryDelay.Items.Add(CStr(n))
         Next
@@ -298,6 +300,7 @@ Public Class frmSettings
 
         sa = Split(ReadSetting("Video Roll Times", ""), ","c)
         sa = Split(sa(0), ";")
+        Me.txtVideoServeRollTime.SelectedIndex = -1 : Me.txtVideoServeRollTime.Items.Clear()
         For n = 200 To 0 Step -5
             If (n <> 0) Then
                 Me.txtVideoServeRollTime.Items.Add(Format(n / 10, "0.0"))
@@ -409,6 +412,7 @@ Public Class frmSettings
         mnuLanguageEnglish.Checked = False
         mnuLanguageFrench.Checked = False
         mnuLanguageItalian.Checked = False
+        mnuLanguageSpanish.Checked = False
 
         sa = Split(ReadSetting("Language", ""), ",")
         If sa(0) <> "" Then
@@ -529,8 +533,7 @@ Public Class frmSettings
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteT.Click
-        ' The guard tests the current PlayerT, but the name deleted is the one in the text box.
-        If PlayerT.Trim() <> "" Then
+        If txtPlayerT.Text.Trim() <> "" Then
             PlayerT = Replace(txtPlayerT.Text.Trim, "&&", "&")
             DeleteSetting("Player1", PlayerT)
             PlayerProfileFileName = FolderName & "\" & PlayerT & ".ptp"
@@ -589,9 +592,7 @@ Public Class frmSettings
     End Sub
 
     Private Sub btnDeleteO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteO.Click
-        If PlayerO.Trim() <> "" Then
-            ' The guard tests the current PlayerO, but the name deleted is the one in the text
-            ' box.
+        If txtPlayerO.Text.Trim() <> "" Then
             PlayerO = Replace(txtPlayerO.Text.Trim, "&&", "&")
 
             DeleteSetting("Player2", PlayerO)
@@ -719,7 +720,7 @@ Public Class frmSettings
                 Dim k As String = Split(ReadSetting("Key", ""), ",")(0)
                 Dim r As String = Split(ReadSetting("Registered Name", ""), ",")(0)
                 Dim iv As String = Split(ReadSetting("Initial Version", ""), ",")(0)
-                Dim kv As String = Split(ReadSetting("KeyChanges", ""), ",")(0)
+                Dim kv As String = Split(ReadSetting("Key Changes", ""), ",")(0)
                 Dim il As String = Split(ReadSetting("Initial Language", ""), ",")(0)
                 Dim l As String = Split(ReadSetting("Language", ""), ",")(0)
 
@@ -743,7 +744,7 @@ Public Class frmSettings
                 UpdateSetting("First Run", fr, "", False)
                 UpdateSetting("Initial Version", iv, "", False)
                 UpdateSetting("Current Version", VersionNumber, "", False)
-                UpdateSetting("KeyChanges", kv, "", False)
+                UpdateSetting("Key Changes", kv, "", False)
                 UpdateSetting("Initial Language", il, "", False)
                 UpdateSetting("Language", l, "", False)
                 ' The form reloads to show the default values.
@@ -1030,7 +1031,7 @@ Public Class frmSettings
 
     Private Sub TellUserHowToChangeLanguage(ByVal Language As String)
 
-        MessageBox.Show("You must now restart SelvoVo Tennis to change language.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
+        MessageBox.Show("You must now restart " & AppName & " to change language.", AppName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
 
         ' The form closes first, so its Closing handler saves the settings before the program
         ' exits.

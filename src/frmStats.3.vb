@@ -1,8 +1,6 @@
 Partial Public Class frmStats
     Inherits System.Windows.Forms.Form
 
-    Dim Col2 As String
-
     ''' <summary>
     ''' Rebuilds every caption from the current check states, so it can be called again after any
     ''' set, player or menu toggle. It covers the status line, the two player columns and the serve,

@@ -1,0 +1,129 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program's forms as Main does, on a settings file and match folder of the tests'
+''' own, and runs every test body on one thread, the one that created the forms.
+''' </summary>
+Friend Module TestApp
+
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private Started As Boolean
+    Friend ReadOnly DataFolder As String = Path.Combine(Path.GetTempPath(), "CalneRenTests" & Process.GetCurrentProcess().Id)
+
+    Sub New()
+        Dim UiThread As New Thread(Sub()
+                                       For Each Job As Action In Work.GetConsumingEnumerable()
+                                           Job()
+                                       Next
+                                   End Sub)
+        UiThread.IsBackground = True
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.Start()
+    End Sub
+
+    ''' <summary>Runs Body on the forms' thread and rethrows what it throws.</summary>
+    Friend Sub UI(Body As Action)
+        If Not Started Then
+            Started = True
+            Run(AddressOf Start)
+        End If
+        Run(Body)
+    End Sub
+
+    Private Sub Run(Body As Action)
+        Dim Failure As Exception = Nothing
+        Using Done As New ManualResetEventSlim
+            Work.Add(Sub()
+                         Try
+                             Body()
+                         Catch ex As Exception
+                             Failure = ex
+                         End Try
+                         Done.Set()
+                     End Sub)
+            Done.Wait()
+        End Using
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    Private Sub Start()
+        AppFolder = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+        AppName = "CalneRen"
+        VersionNumber = "1.0.0"
+        AppDataFolder = DataFolder
+        Directory.CreateDirectory(AppDataFolder)
+        SettingsFileName = AppDataFolder & "\Settings.ini"
+        SettingsBackupFileName = AppDataFolder & "\SettingsBackup.ini"
+        SettingsDefaultFileName = AppFolder & "\SettingsDefault.ini"
+        Locale = "en"
+        DecimalSeparator = "."
+        TimeSeparator = ":"
+        File.Copy(SettingsDefaultFileName, SettingsFileName, True)
+        UpdateSetting("Match Folder", AppDataFolder & "\Matches", "", False)
+        BackupSettings()
+        KVal = Split(ReadSetting("Key", ""), ",")(0)
+        OwnerVal = Split(ReadSetting("Registered Name", ""), ",")(0)
+        Portrait = True
+        SquareScreen = False
+        SetScale(New frmBlank, Split(ReadSetting("Court Window Size", ""), ",")(0), True)
+        CommandLineArgs = New String() {"None", "N"}
+        frmNewMatchM = New frmNewMatch
+        ScaleForm(frmNewMatchM, cs, 0)
+        SetFormSize(frmNewMatchM, False)
+        frmTTM = New frmTT
+        ScaleForm(frmTTM, cs, 0)
+        SetFormSize(frmTTM, False)
+        ' What frmNewMatch's Load does, less the licence message the user would click away.
+        FromFormName(0) = "frmNewMatch"
+        FolderName = Split(ReadSetting("Match Folder", ""), ",")(0)
+        CreateMatchFolder()
+        CheckOKtoRun(KVal, OwnerVal, VersionNumber, False)
+        ResetNewMatch()
+        frmNewMatchM.tmrCheckForFile.Enabled = False
+    End Sub
+
+    ''' <summary>Calls a form's event handler by name, as a click on its control does.</summary>
+    Friend Sub Handle(Target As Object, Handler As String, Optional Args As EventArgs = Nothing)
+        Target.GetType().GetMethod(Handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Target, New Object() {Target, If(Args, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>Starts a singles match from the new-match screen and returns its file's lines.</summary>
+    Friend Function StartMatch(PlayerT As String, PlayerO As String, Optional FirstSetT As String = "0", Optional FirstSetO As String = "0") As String()
+        ' The new-match screen is the bottom of the screens' stack, as when a match is closed.
+        FormDepth = 0
+        With frmNewMatchM
+            .txtSetT1.Text = FirstSetT
+            .txtSetO1.Text = FirstSetO
+            .txtPlayerT.Text = PlayerT
+            .txtPlayerO.Text = PlayerO
+            .txtTournament.Text = "Practice Match"
+            .txtCourtSurface.Text = "Hard"
+            .txtOtherInfo.Text = "Round 1"
+        End With
+        Dim Existing As String = FolderName & "\" & PlayerT & "_" & PlayerO & "_" & Format(frmNewMatchM.DTPicker.Value, frmNewMatchM.DTPicker.CustomFormat) & ".ptf"
+        If File.Exists(Existing) Then File.Delete(Existing)
+        Handle(frmNewMatchM, "btnStart_Click")
+        Return File.ReadAllLines(MatchFileName)
+    End Function
+
+    ''' <summary>Starts a singles match with T serving, scored with the player buttons.</summary>
+    Friend Function StartScoring(PlayerT As String, PlayerO As String, Optional FirstSetT As String = "0", Optional FirstSetO As String = "0") As String()
+        StartMatch(PlayerT, PlayerO, FirstSetT, FirstSetO)
+        frmTTM.radServingT.Checked = True
+        Handle(frmTTM, "radServingT_Click")
+        If Not frmTTM.mnuScoreOnly.Checked Then Handle(frmTTM, "mnuScoreOnly_Click")
+        Return File.ReadAllLines(MatchFileName)
+    End Function
+
+    ''' <summary>Wins points with the player buttons, "T" or "O" for each letter.</summary>
+    Friend Sub Score(Winners As String)
+        For Each Winner As Char In Winners
+            Handle(frmTTM, If(Winner = "T"c, "mnuMissedT_Click", "mnuMissedO_Click"))
+        Next
+    End Sub
+
+End Module
