@@ -33,9 +33,9 @@
     Friend WithEvents cmbGamesPerSet As System.Windows.Forms.ComboBox
     Friend WithEvents lblTieBreakAtGames As System.Windows.Forms.Label
     Friend WithEvents cmbTieBreakAtGames As System.Windows.Forms.ComboBox
+    Friend WithEvents chkSuddenDeathDeuce As System.Windows.Forms.CheckBox
     Friend WithEvents lblLastSetFormat As System.Windows.Forms.Label
     Friend WithEvents cmbLastSetFormat As System.Windows.Forms.ComboBox
-    Friend WithEvents chkSuddenDeathDeuce As System.Windows.Forms.CheckBox
     Friend WithEvents lblSetScore As System.Windows.Forms.Label
     Friend WithEvents lblSetT As System.Windows.Forms.Label
     Friend WithEvents lblSetO As System.Windows.Forms.Label
@@ -93,9 +93,9 @@
         Me.cmbGamesPerSet = New System.Windows.Forms.ComboBox
         Me.lblTieBreakAtGames = New System.Windows.Forms.Label
         Me.cmbTieBreakAtGames = New System.Windows.Forms.ComboBox
+        Me.chkSuddenDeathDeuce = New System.Windows.Forms.CheckBox
         Me.lblLastSetFormat = New System.Windows.Forms.Label
         Me.cmbLastSetFormat = New System.Windows.Forms.ComboBox
-        Me.chkSuddenDeathDeuce = New System.Windows.Forms.CheckBox
         Me.lblSetScore = New System.Windows.Forms.Label
         Me.lblSetT = New System.Windows.Forms.Label
         Me.lblSetO = New System.Windows.Forms.Label
@@ -254,6 +254,11 @@
         resources.ApplyResources(Me.cmbTieBreakAtGames, "cmbTieBreakAtGames")
         Me.cmbTieBreakAtGames.Name = "cmbTieBreakAtGames"
         '
+        'chkSuddenDeathDeuce
+        '
+        resources.ApplyResources(Me.chkSuddenDeathDeuce, "chkSuddenDeathDeuce")
+        Me.chkSuddenDeathDeuce.Name = "chkSuddenDeathDeuce"
+        '
         'lblLastSetFormat
         '
         resources.ApplyResources(Me.lblLastSetFormat, "lblLastSetFormat")
@@ -265,11 +270,6 @@
         Me.cmbLastSetFormat.Items.AddRange(New Object() {"Tie-Break", "Long Set", "7-Only", "10-Only", "10-Champions"})
         resources.ApplyResources(Me.cmbLastSetFormat, "cmbLastSetFormat")
         Me.cmbLastSetFormat.Name = "cmbLastSetFormat"
-        '
-        'chkSuddenDeathDeuce
-        '
-        resources.ApplyResources(Me.chkSuddenDeathDeuce, "chkSuddenDeathDeuce")
-        Me.chkSuddenDeathDeuce.Name = "chkSuddenDeathDeuce"
         '
         'lblSetScore
         '
@@ -438,9 +438,9 @@
         Me.Controls.Add(Me.cmbGamesPerSet)
         Me.Controls.Add(Me.lblTieBreakAtGames)
         Me.Controls.Add(Me.cmbTieBreakAtGames)
+        Me.Controls.Add(Me.chkSuddenDeathDeuce)
         Me.Controls.Add(Me.lblLastSetFormat)
         Me.Controls.Add(Me.cmbLastSetFormat)
-        Me.Controls.Add(Me.chkSuddenDeathDeuce)
         Me.Controls.Add(Me.lblSetScore)
         Me.Controls.Add(Me.lblSetT)
         Me.Controls.Add(Me.lblSetO)
