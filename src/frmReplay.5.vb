@@ -95,4 +95,235 @@ Partial Public Class frmReplay
 
     End Sub
 
+    Private Sub frmReplay_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+
+        mnuGraphicsSmoothing.Checked = (Split(ReadSetting("Graphics Smoothing", ""), ",")(0) = "On")
+        mnuDisplayShotKey.Checked = (InStr(Split(ReadSetting("Display Shot Key", ""), ",")(0), "Yes") <> 0)
+        pnlKey.Visible = mnuDisplayShotKey.Checked
+        mnuSmallBallSize.Checked = GetBallSize
+        destRect.Size = New Size(BallSize, BallSize)
+        mnuBW.Checked = frmTTM.mnuBW.Checked
+        ShotLineColour = LabelColour
+        SetPlayerCaption()
+        If IsMdiChild = False Then
+            CourtColour = FormColour
+            If frmNewMatchM.mnuZoomFullScreen.Checked Then
+                SetZoom("Full Screen", Me)
+                ScaleForm(Me, ScaleReduceFactor, ScaleReduceFactor * cs)
+                SetFormSize(Me, Me.WindowState = FormWindowState.Maximized)
+            End If
+        Else
+            mnuLineColour.Enabled = False
+            mnuBW.Enabled = False
+        End If
+        btnOptions.Top = CourtHeight / 2 - btnOptions.Height / 2 * ch
+        btnOptions.Left = (5 * cs + co) * cw
+        pnlShotSelection.Hide()
+        Ball.Hide()
+        ' PointNumber is set by the screen that opens this one.
+        DoLoad = True
+
+    End Sub
+
+    Private Sub frmReplay_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+
+        If DoLoad Then
+            DoLoad = False
+            ' DrawPoint appends to the narrative labels and shows the serve marker again.
+            lblServeNarrative.Text = "" : lblReturnNarrative.Text = "" : lblShotNarrative.Text = ""
+            Ball.Hide()
+            DrawBmap = New Bitmap(CInt(CourtWidth + 2 * co), CInt(CourtHeight), Me.CreateGraphics)
+            Dim g As Graphics = Graphics.FromImage(DrawBmap)
+            DrawCourt(g, True)
+            SetGraphicsQuality(g)
+            DrawPoint(g)
+            pnlScore.Visible = mnuShowName.Checked
+            PositionButtons()
+            ' A normal window grows to show the narratives, the score, the buttons and the key
+            ' below the court.
+            If WindowState = FormWindowState.Normal Then
+                pnlKey.Top = pnlButtons.Top + pnlButtons.Height + 5 * cs
+                ClientSize = New Size(ClientSize.Width, IIf(pnlKey.Visible, pnlKey.Top + pnlKey.Height, pnlButtons.Top + pnlButtons.Height) + 5 * cs)
+            End If
+        End If
+        If Not DrawBmap Is Nothing Then eventArgs.Graphics.DrawImage(DrawBmap, 0, 0)
+
+    End Sub
+
+    Private Sub frmReplay_Closing(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+
+        tmrReplay.Enabled = False
+        DrawBmap = Nothing
+        ShowReturnForm(Me, "frmReplay", Not (WindowState = FormWindowState.Maximized))
+
+    End Sub
+
+    Private Sub tmrReplay_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tmrReplay.Tick
+
+        ' NextShot and PreviousShot stop the timer at either end of the match.
+        If FastForward Then NextShot() Else PreviousShot()
+
+    End Sub
+
+    Private Sub btnStop_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnStop.Click
+
+        tmrReplay.Enabled = False
+
+    End Sub
+
+    Private Sub mnuAutoReplayFast_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuAutoReplayFast.Click, mnuAutoReplaySlow.Click
+
+        mnuAutoReplayFast.Checked = eventSender Is mnuAutoReplayFast
+        mnuAutoReplaySlow.Checked = Not mnuAutoReplayFast.Checked
+        tmrReplay.Interval = IIf(mnuAutoReplayFast.Checked, 400, 1200)
+
+    End Sub
+
+    Private Sub mnuLinesShow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuLinesShow.Click, mnuLinesServes.Click, mnuLinesHide.Click
+
+        ' These three options behave like radio buttons, so exactly one is checked.
+        mnuLinesShow.Checked = eventSender Is mnuLinesShow
+        mnuLinesServes.Checked = eventSender Is mnuLinesServes
+        mnuLinesHide.Checked = eventSender Is mnuLinesHide
+        DoLoad = True
+        Invalidate()
+
+    End Sub
+
+    Private Sub mnuOriginalEnd_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuOriginalEnd.Click, mnuShowNarrative.Click, mnuShowName.Click
+
+        ' Paint shows or hides pnlScore by mnuShowName and places the buttons.
+        CType(eventSender, MenuItem).Checked = Not CType(eventSender, MenuItem).Checked
+        DoLoad = True
+        Invalidate()
+
+    End Sub
+
+    Private Sub mnuDisplayShotKey_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuDisplayShotKey.Click
+
+        mnuDisplayShotKey.Checked = Not mnuDisplayShotKey.Checked
+        UpdateSetting("Display Shot Key", IIf(mnuDisplayShotKey.Checked, "Yes", "No"), "", False)
+        pnlKey.Visible = mnuDisplayShotKey.Checked
+        DoLoad = True
+        Invalidate()
+
+    End Sub
+
+    Private Sub lblClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblClose.Click
+
+        mnuDisplayShotKey.Checked = False
+        pnlKey.Hide()
+        DoLoad = True
+        Invalidate()
+
+    End Sub
+
+    Private Sub p1_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles p1.Paint, p2.Paint, p3.Paint, p4.Paint, p5.Paint, p6.Paint
+
+        ' p1 to p6 show the balls for these outcomes, in this order.
+        Dim Outcome As String = Choose(Val(CType(eventSender, Control).Name.Substring(1)), "In", "Serve Winner", "Ace", "Out", "Let", "Out Pressing")
+        DrawBall(eventArgs.Graphics, Outcome, 0, 0, IIf(WindowState = FormWindowState.Maximized, BallSize * ScaleReduceFactor, BallSize))
+
+    End Sub
+
+    Private Sub mnuGraphicsSmoothing_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGraphicsSmoothing.Click
+
+        ' Paint reads the setting through SetGraphicsQuality.
+        mnuGraphicsSmoothing.Checked = Not mnuGraphicsSmoothing.Checked
+        UpdateSetting("Graphics Smoothing", IIf(mnuGraphicsSmoothing.Checked, "On", "Off"), "", False)
+        DoLoad = True
+        Invalidate()
+
+    End Sub
+
+    Private Sub mnuSmallBallSize_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSmallBallSize.Click
+
+        mnuSmallBallSize.Checked = Not mnuSmallBallSize.Checked
+        SetBallSize(mnuSmallBallSize.Checked, True)
+        destRect.Size = New Size(BallSize, BallSize)
+        DoLoad = True
+        Invalidate()
+
+    End Sub
+
+    Private Sub mnuShotSelection_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuShotSelection.Click
+
+        ShowPanel(Me, pnlShotSelection, mnuBW.Checked)
+
+    End Sub
+
+    Private Sub btnApplySetFilter_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnApplySetFilter.Click
+
+        pnlShotSelection.Hide()
+        DoLoad = True
+        Invalidate()
+
+    End Sub
+
+    Private Sub btnOptions_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOptions.Click
+
+        ' The repaint under the menu reuses DrawBmap.
+        DoLoad = False
+        cxmOptions.Show(Me, New System.Drawing.Point(btnOptions.Left, btnOptions.Top))
+
+    End Sub
+
+    Private Sub cxmOptions_Popup(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cxmOptions.Popup
+
+        ' Opening the options menu stops the auto replay.
+        tmrReplay.Enabled = False
+
+    End Sub
+
+    Private Sub mnuShotCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuShotCancel.Click
+
+        DoLoad = False
+        Invalidate()
+
+    End Sub
+
+    Private Sub mnuExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExit.Click
+
+        Close()
+
+    End Sub
+
+    Private Sub mnuPrint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPrint.Click
+
+        ' The options button and the replay buttons are left out of the printed image.
+        btnOptions.Hide()
+        pnlButtons.Hide()
+        Try
+            Dim pd As New PrintDialog
+            pd.UseEXDialog = True
+            If pd.ShowDialog() = DialogResult.OK Then
+                PrintForm1.PrinterSettings = pd.PrinterSettings
+                Me.Refresh()
+                PrintForm1.Print()
+            End If
+            pd.Dispose()
+        Catch
+            MsgBox(GetResString("Failed to Print") & ": " & Err.Description, MsgBoxStyle.Exclamation)
+        End Try
+        btnOptions.Show()
+        pnlButtons.Show()
+
+    End Sub
+
+    Private Sub PrintDocument1_PrintPage(ByVal eventSender As System.Object, ByVal eventArgs As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+
+        eventArgs.Graphics.DrawImage(memoryImage, 0, 0)
+
+    End Sub
+
+    Private Sub Ball_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Ball.Paint
+
+        ' The serve marker is drawn at a fixed small size, so BallSize is put back afterwards.
+        Dim tempBallsize As Short = BallSize
+        BallSize = CShort(5.0F * cs * cf)
+        DrawBall(eventArgs.Graphics, "In", 0, 0, 0)
+        BallSize = tempBallsize
+
+    End Sub
+
 End Class

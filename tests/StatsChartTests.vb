@@ -1,0 +1,101 @@
+Public Class StatsChartTests
+
+    ''' <summary>
+    ''' Opens a recorded match as the command line does: set 1 is the sample game of specs/files.md
+    ''' and three games won with aces and return winners (4 games a set); set 2 has a double fault,
+    ''' a return winner and an ace. 20 points, the evaluation limit.
+    ''' </summary>
+    Private Sub OpenMatch()
+        Dim Lines As New Collections.Generic.List(Of String) From {
+            "Match Details,Alice,Beth,15-Mar-2025,Practice Match,Hard,Outdoor,Round 1,",
+            "Start Time,10:00:00", "Server,T", "Player Ends,T",
+            "Shot,T,Serve,First Serve,132.67,305.33,Ace,80.5,110.25,,10:00:20", "Point,T,15,,10:00:21",
+            "Shot,T,Serve,First Serve,107.33,305.33,Out,212.5,120.75,,10:00:45",
+            "Shot,T,Serve,Second Serve,107.33,305.33,In,160.25,125.5,,10:00:55",
+            "Shot,O,Return,Second Return,165.5,22.75,In,110.25,250.5",
+            "Shot,T,Forehand,Drive,110.5,255.25,Winner,60.75,40.5", "Point,T,30,,10:01:10",
+            "Comment,T,Good depth",
+            "Shot,T,Serve,First Serve,132.67,305.33,In,85.5,130.25,,10:01:30",
+            "Shot,O,Return,First Return,70.25,20.5,In,150.75,270.25",
+            "Shot,T,Backhand,Slice,150.5,280.25,Netted,140.25,165.5", "Point,O,30,15,10:01:45",
+            "Shot,T,Serve,First Serve,107.33,305.33,Serve Winner,150.25,100.5,,10:02:05", "Point,T,40,15,10:02:06",
+            "Custom Stat,T,Serve and volley",
+            "Shot,T,Serve,First Serve,132.67,305.33,In,95.5,140.25,,10:02:30",
+            "Shot,O,Return,First Return,75.5,18.25,Out,30.5,290.75", "Point,T,G,15,10:02:38",
+            "Game,T,1,0,10:02:39"}
+        For Game = 2 To 4
+            For Each Pts In {"15", "30", "40", "G"}
+                If Game = 3 Then
+                    Lines.Add("Shot,T,Serve,First Serve,132.67,305.33,Ace,80.5,110.25,,10:05:00")
+                Else
+                    Lines.Add("Shot,O,Serve,First Serve,107.33,14.67,In,150.25,200.5,,10:05:00")
+                    Lines.Add("Shot,T,Return,First Return,110.5,300.25,Winner,60.75,40.5")
+                End If
+                Lines.Add("Point,T," & Pts & ",,10:05:10")
+            Next
+            Lines.Add("Game,T," & Game & ",0,10:06:00")
+        Next
+        Lines.AddRange({"Set,T,1,0,10:20:00",
+            "Shot,T,Serve,First Serve,132.67,305.33,Out,212.5,120.75,,10:21:00",
+            "Shot,T,Serve,Second Serve,132.67,305.33,Netted,160.25,160.5,,10:21:10", "Point,O,,15,10:21:11",
+            "Shot,T,Serve,First Serve,107.33,305.33,In,160.25,125.5,,10:21:30",
+            "Shot,O,Return,First Return,165.5,22.75,Winner,110.25,290.5", "Point,O,,30,10:21:40",
+            "Shot,T,Serve,First Serve,132.67,305.33,Ace,80.5,110.25,,10:22:00", "Point,T,15,30,10:22:01"})
+        Dim FileName As String = FolderName & "\Alice_Beth_Stats.ptf"
+        File.WriteAllLines(FileName, Lines)
+        frmNewMatchM.cmbSetsPerMatch.Text = "3"
+        frmNewMatchM.cmbGamesPerSet.Text = "4"
+        CommandLineArgs = New String() {FileName, "N"}
+        MatchFileName = ""
+        Handle(frmNewMatchM, "tmrCheckForFile_Tick")
+    End Sub
+
+    Private Function Row(Stats As frmStats) As String
+        With Stats
+            Return String.Join("|", .lblTotPointsWonT.Text, .lblTotPointsWonO.Text, .lblAcesT.Text, .lblAcesO.Text,
+                .lblDoubleFaultsT.Text, .lblDoubleFaultsO.Text, .lblWinnersT.Text, .lblWinnersO.Text,
+                .lblUnforcedErrorsT.Text, .lblUnforcedErrorsO.Text, .lblFirstServePctT.Text, .lblFirstServePctO.Text)
+        End With
+    End Function
+
+    <Fact>
+    Sub StatisticsCountTheMatchFileBySet()
+        UI(Sub()
+               OpenMatch()
+               Handle(frmTTM, "mnuStats_Click")
+               ' Points won, aces / serve winners, double faults, winners / forcing errors,
+               ' unforced errors and first serves in, T then O.
+               Assert.Equal("Match Stats", frmStatsM.lblStatus.Text)
+               Assert.Equal("17|3|6 / 1|0 / 0|1|0|9 / 0|1 / 0|1|1|83%|100%", Row(frmStatsM))
+               Handle(frmStatsM, "mnuFilter_Click")
+               frmStatsM.chkSet1.Checked = False
+               Handle(frmStatsM, "btnApplyFilter_Click")
+               Assert.Equal("2nd Set Stats", frmStatsM.lblStatus.Text)
+               Assert.Equal("1|2|1 / 0|0 / 0|1|0|0 / 0|1 / 0|0|0|67%|", Row(frmStatsM))
+               frmStatsM.Close()
+               Assert.True(frmTTM.Visible)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Sub ChartTracesEveryPointOfTheMatch()
+        UI(Sub()
+               OpenMatch()
+               Handle(frmTTM, "mnuGraph_Click")
+               Application.DoEvents()
+               Dim Field = Function(Name As String) GetType(frmChart).GetField(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frmChartM)
+               Dim Zoom As Single = Field("Zoom"), X As Single = Field("StartOffset"), Y As Single = frmChartM.DrawBmap.Height / 2
+               ' Each point steps Zoom right, up for T and down for O: the trace passes through the
+               ' middle of each step.
+               For Each Line In File.ReadAllLines(MatchFileName)
+                   If Not Line.StartsWith("Point,") Then Continue For
+                   Dim Sign As Integer = If(Line.Split(","c)(1) = "T", -1, 1)
+                   Assert.NotEqual(FormColour.ToArgb(), frmChartM.DrawBmap.GetPixel(CInt(X + Zoom / 2), CInt(Y + Sign * Zoom / 2)).ToArgb())
+                   X += Zoom : Y += Sign * Zoom
+               Next
+               frmChartM.Close()
+               Assert.True(frmTTM.Visible)
+           End Sub)
+    End Sub
+
+End Class
