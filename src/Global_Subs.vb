@@ -304,7 +304,9 @@ Partial Module [Global]
         Catch
             'do nothing
         Finally
-            Application.Exit()
+            ' ExitThread ends the message loop without raising Closing again: frmTT's Dispose only
+            ' hides it, so Application.Exit would run frmTT_Closing after the forms are gone.
+            Application.ExitThread()
         End Try
 
     End Sub
