@@ -24,6 +24,7 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
         Public Sub Print()
             Dim Image As New Bitmap(Form.ClientSize.Width, Form.ClientSize.Height)
             Form.DrawToBitmap(Image, New Rectangle(0, 0, Image.Width, Image.Height))
+            DrawControls(Form, Image, Point.Empty)
             Using Document As New PrintDocument()
                 If PrinterSettings IsNot Nothing Then Document.PrinterSettings = PrinterSettings
                 If PrintAction = PrintAction.PrintToFile Then
@@ -42,6 +43,18 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
                 End If
             End Using
             Image.Dispose()
+        End Sub
+
+        ''' <summary>Draws the visible child controls back to front, as Mono's DrawToBitmap leaves them out.</summary>
+        Private Sub DrawControls(Parent As Control, Image As Bitmap, Offset As Point)
+            For Index As Integer = Parent.Controls.Count - 1 To 0 Step -1
+                Dim Child As Control = Parent.Controls(Index)
+                If Child.Visible AndAlso Child.Width > 0 AndAlso Child.Height > 0 Then
+                    Dim At As New Point(Offset.X + Child.Left, Offset.Y + Child.Top)
+                    Child.DrawToBitmap(Image, New Rectangle(At, Child.Size))
+                    DrawControls(Child, Image, At)
+                End If
+            Next
         End Sub
 
     End Class

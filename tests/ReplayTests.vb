@@ -12,7 +12,7 @@ Public Class ReplayTests
             "Shot,T,Serve,First Serve,107.33,305.33,Serve Winner,150.25,100.5,,10:02:05", "Point,T,40,15,10:02:06", "Custom Stat,T,Serve and volley",
             "Shot,T,Serve,First Serve,132.67,305.33,In,95.5,140.25,,10:02:30", "Shot,O,Return,First Return,75.5,18.25,Out,30.5,290.75", "Point,T,G,15,10:02:38",
             "Game,T,1,0,10:02:39", "Set,T,1,0,10:02:40",
-            "Shot,O,Serve,First Serve,107.33,14.67,Ace,90.5,210.25,,10:03:05", "Point,O,,15,10:03:06"})
+            "Shot,O,Serve,First Serve,107.33,14.67,Out,90.5,210.25,,10:03:05", "Point,T,15,,10:03:06"})
         CommandLineArgs = New String() {FileName, "N"}
         MatchFileName = ""
         Handle(frmNewMatchM, "tmrCheckForFile_Tick")
@@ -31,22 +31,23 @@ Public Class ReplayTests
     Sub SteppingByPointAndSetDrawsThatPointWithItsScoreAndNarrative()
         UI(Sub()
                Dim Replay = OpenReplay()
-               Assert.True(Drawn(Replay, 80.5, 110.25))
+               Assert.Equal({"15", "First Serve (Ace) "}, {Replay.lblPtsT.Text, Replay.lblServeNarrative.Text})
                Handle(Replay, "btnNext_Click")
                Replay.Refresh()
-               Assert.Equal({"30", ""}, {Replay.lblPtsT.Text, Replay.lblPtsO.Text})
-               Assert.Equal("First Serve (Out) Second Serve (In) ", Replay.lblServeNarrative.Text)
-               Assert.True(Drawn(Replay, 60.75, 40.5))
-               Assert.False(Drawn(Replay, 80.5, 110.25))
+               Assert.Equal({"30", "First Serve (Out) Second Serve (In) "}, {Replay.lblPtsT.Text, Replay.lblServeNarrative.Text})
+               Assert.True(Drawn(Replay, 212.5, 120.75))
                Handle(Replay, "btnNextSet_Click")
                Replay.Refresh()
                Assert.Equal(6, PointNumber)
-               Assert.Equal({"1", "0", "15"}, {Replay.txtSetT1.Text, Replay.txtSetO1.Text, Replay.lblPtsO.Text})
+               Assert.Equal({"1", "0", "15"}, {Replay.txtSetT1.Text, Replay.txtSetO1.Text, Replay.lblPtsT.Text})
                Assert.True(Drawn(Replay, 90.5, 210.25))
+               Handle(Replay, "btnPrevious_Click")
+               Replay.Refresh()
+               Assert.Equal({"", "First Return (Out) "}, {Replay.lblPtsT.Text, Replay.lblReturnNarrative.Text})
                Handle(Replay, "btnPreviousSet_Click")
                Replay.Refresh()
                Assert.Equal(1, PointNumber)
-               Assert.Equal("First Serve (Ace) ", Replay.lblServeNarrative.Text)
+               Assert.False(Drawn(Replay, 212.5, 120.75))
                Handle(Replay, "mnuExit_Click")
            End Sub)
     End Sub
@@ -70,13 +71,14 @@ Public Class ReplayTests
     Sub TheShotSelectionLeavesOutTheShotsUnticked()
         UI(Sub()
                Dim Replay = OpenReplay()
+               Handle(Replay, "btnNext_Click")
                Handle(Replay, "mnuShotSelection_Click")
                Replay.chkFirstServe.Checked = False
                Handle(Replay, "btnApplySetFilter_Click")
                Replay.Refresh()
                Assert.False(Replay.pnlShotSelection.Visible)
-               Assert.Equal("", Replay.lblServeNarrative.Text)
-               Assert.False(Drawn(Replay, 80.5, 110.25))
+               Assert.Equal("Second Serve (In) ", Replay.lblServeNarrative.Text)
+               Assert.False(Drawn(Replay, 212.5, 120.75))
                Handle(Replay, "mnuExit_Click")
            End Sub)
     End Sub

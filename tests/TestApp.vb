@@ -31,6 +31,8 @@ Friend Module TestApp
             Started = True
             Run(AddressOf Start)
         End If
+        ' Each test starts with the new-match screen at the bottom of the screens' stack.
+        FormDepth = 0
         Run(Body)
     End Sub
 
@@ -93,8 +95,6 @@ Friend Module TestApp
 
     ''' <summary>Starts a singles match from the new-match screen and returns its file's lines.</summary>
     Friend Function StartMatch(PlayerT As String, PlayerO As String, Optional FirstSetT As String = "0", Optional FirstSetO As String = "0") As String()
-        ' The new-match screen is the bottom of the screens' stack, as when a match is closed.
-        FormDepth = 0
         With frmNewMatchM
             .txtSetT1.Text = FirstSetT
             .txtSetO1.Text = FirstSetO

@@ -1,0 +1,75 @@
+Public Class ReportTests
+
+    ''' <summary>The report page's panels by form name, its two page markers left out.</summary>
+    Private Shared Function Panels() As String()
+        Dim Names As New List(Of String)
+        For Each Panel As Form In frmReportM.MdiChildren
+            If Panel.Name <> "frmReportBackground" Then Names.Add(Panel.Name)
+        Next
+        Names.Sort()
+        Return Names.ToArray()
+    End Function
+
+    ''' <summary>Opens a top menu, as the mouse does, and clicks its item.</summary>
+    Private Shared Sub Pick(Menu As MenuItem, Item As MenuItem)
+        Menu.PerformSelect()
+        Item.PerformClick()
+    End Sub
+
+    ''' <summary>Picks a page from the View menu.</summary>
+    Private Shared Sub ViewPage(Name As String)
+        For Each Item As MenuItem In frmReportM.mnuView.MenuItems
+            If Item.Text = Name Then Pick(frmReportM.mnuView, Item) : Exit Sub
+        Next
+    End Sub
+
+    <Fact>
+    Sub ASavedLayoutLoadsBackWithTheSamePanels()
+        UI(Sub()
+               Dim Shipped As String = ReadSetting("Report Page Layout", "Score and Stats")
+               StartScoring("Ivy", "Jo")
+               Score("TT")
+               CallShowForm(frmTTM, "frmReport")
+               With frmReportM
+                   ViewPage("Score and Stats")
+                   Pick(.mnuEdit, .mnuUnlock)
+                   Pick(.mnuEdit, .mnuAddShotKey)
+                   Pick(.mnuFile, .mnuSaveLayout)
+                   Pick(.mnuFile, .mnuNewLayout)
+                   Assert.Empty(Panels())
+                   ViewPage("Score and Stats")
+                   Assert.Equal({"frmReportScore", "frmShotKey", "frmStats"}, Panels())
+                   For Each Panel As Form In .MdiChildren
+                       If TypeOf Panel Is frmReportScore Then Assert.Equal("Ivy", CType(Panel, frmReportScore).txtPlayerT.Text)
+                   Next
+                   .Close()
+               End With
+               UpdateSetting("Report Page Layout", "Score and Stats", Split(Shipped, ",")(0))
+           End Sub)
+    End Sub
+
+    <Fact>
+    Sub TheMatchSummaryAndAPlayerProfileAreSavedWithTheirKeywordsReplaced()
+        UI(Sub()
+               StartScoring("Kim", "Lea")
+               UpdateSetting("Match Summary Template", "<Player1> beat <Player2>")
+               UpdateSetting("Player Profile Template", "Notes on <Player>")
+               Handle(frmTTM, "mnuSummary_Click")
+               frmReportTextM.txtText.AppendText(" easily")
+               Handle(frmReportTextM, "mnuSave_Click")
+               Assert.Contains(File.ReadAllLines(MatchFileName), Function(Line) Line.StartsWith("Match Summary,Kim beat Lea easily;"))
+               Handle(frmTTM, "mnuSummary_Click")
+               Assert.Equal("Kim beat Lea easily", frmReportTextM.txtText.Text)
+               Handle(frmReportTextM, "mnuSave_Click")
+
+               Handle(frmTTM, "mnuEditProfileT_Click")
+               Handle(frmReportTextM, "mnuSave_Click")
+               Assert.Contains("Text,Notes on Kim;", File.ReadAllText(FolderName & "\Kim.ptp"))
+               UpdateSetting("Player Profile Template", "Changed template")
+               Handle(frmTTM, "mnuEditProfileT_Click")
+               Assert.Equal("Notes on Kim", frmReportTextM.txtText.Text)
+               Handle(frmReportTextM, "mnuSave_Click")
+           End Sub)
+    End Sub
+
+End Class
