@@ -14,7 +14,7 @@ Partial Module [Global]
         Dim OldLine As String = ""
         Hglass()
         fr = File.OpenText(MatchFileName)
-        s = fr.ReadToEnd
+        s = fr.ReadToEnd.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
         For n = 1 To RecsToRemove
             ' Len(s) - 2 skips the trailing CrLf, so the search finds the break before the last
             ' line. Example: "A\r\nB\r\n" (6 chars) searches "A\r\nB", finds the CrLf at 2, takes

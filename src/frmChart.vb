@@ -1320,9 +1320,7 @@ Jump:
         End Try
         ' Tidy Up
         btnOptions.Show()
-        HScrollBar.Show()
-        VScrollBar.Show()
-        picStretchBtn.Show()
+        AdjustScrollBars()
     End Sub
 
     Private Sub frmChart_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize

@@ -494,7 +494,7 @@ Partial Public Class frmGraphical
         tmrDefaultMnu.Enabled = False
     End Sub
 
-    Private Sub mnuServeCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuServeCancel.Click
+    Private Sub mnuServeCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuServeCancel.Click, mnuReturnCancel.Click
         ClickOutcome = ""
         tmrDefaultMnu.Enabled = False
     End Sub

@@ -268,7 +268,7 @@ Partial Public Class frmStats
 
     Private Sub mnuPlayerFilter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuPlayerFilter.Click
 
-        pnlSetFilter.Hide()
+        pnlSetFilter.Left = -5000
         If Not Doubles Then
             ShowPanel(Me, pnlPlayerFilter, mnuBW.Checked, False)
         Else

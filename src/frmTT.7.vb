@@ -338,6 +338,7 @@ ExitExport:
                     ' back the names the text boxes showed before the rename.
                     txtPlayerT.Text = Replace(PlayerT, "&&", "&")
                     txtPlayerO.Text = Replace(PlayerO, "&&", "&")
+                    MatchFileName = sMatchFileName
                     Exit Sub
                 Else
                     File.Delete(MatchFileName)
@@ -370,11 +371,11 @@ ExitExport:
 
             'Change player name in the settings file
             If Player = "T" Then
-                DeleteSetting("Player1", PlayerT) 'Delete player name from list - case is important to avoid duplication
+                DeleteSetting("Player1", Replace(PlayerT, "&&", "&")) 'Delete player name from list - case is important to avoid duplication
                 AddSetting("Player1", Trim(txtPlayerT.Text), "")
                 LoadSettingCombo(frmNewMatchM.comPlayerT, "Player1")
             Else
-                DeleteSetting("Player2", PlayerO) 'Delete player name from list - case is important to avoid duplication
+                DeleteSetting("Player2", Replace(PlayerO, "&&", "&")) 'Delete player name from list - case is important to avoid duplication
                 AddSetting("Player2", Trim(txtPlayerO.Text), "")
                 LoadSettingCombo(frmNewMatchM.comPlayerO, "Player2")
             End If
@@ -390,7 +391,7 @@ ExitExport:
                     .mnuAddCommentO.Text = GetResString("to") & " " & PlayerO
                 Else
 
-                    .mnuChangeServer.Text = PlayerT1
+                    .mnuT1Serving.Text = PlayerT1
                     .mnuT2Serving.Text = PlayerT2
                     .mnuO1Serving.Text = PlayerO1
                     .mnuO2Serving.Text = PlayerO2
@@ -435,6 +436,7 @@ ExitExport:
             Arrow(Nothing)
             txtPlayerT.Text = Replace(PlayerT, "&&", "&")
             txtPlayerO.Text = Replace(PlayerO, "&&", "&")
+            MatchFileName = sMatchFileName
             MessageBox.Show("Error re-naming match file: " & ex.Message, AppName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
         End Try
 

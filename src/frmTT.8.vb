@@ -29,32 +29,32 @@ Partial Public Class frmTT
     Private Sub mnuEnd1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEnd1.Click
         ' MatchOver receives "O" while the comment line is tagged "T". The other retire and
         ' disqualify items mirror this pairing.
-        MatchOver("O", "Retired", True)
         ' Menu captions write a literal '&' as "&&", so the caption is unescaped before it goes
         ' into the match file.
         WriteLine("Comment,T," & mnuEnd1.Text.Trim.Replace("&&", "&"), "")
+        MatchOver("O", "Retired", True)
     End Sub
     Private Sub mnuEnd2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEnd2.Click
-        MatchOver("O", "Disqualified", True)
         WriteLine("Comment,T," & mnuEnd2.Text.Trim.Replace("&&", "&"), "")
+        MatchOver("O", "Disqualified", True)
     End Sub
 
     Private Sub mnuEnd3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEnd3.Click
-        MatchOver("T", "Retired", True)
         WriteLine("Comment,O," & mnuEnd3.Text.Trim.Replace("&&", "&"), "")
+        MatchOver("T", "Retired", True)
     End Sub
     Private Sub mnuEnd4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEnd4.Click
-        MatchOver("T", "Disqualified", True)
         WriteLine("Comment,O," & mnuEnd4.Text.Trim.Replace("&&", "&"), "")
+        MatchOver("T", "Disqualified", True)
     End Sub
 
     Private Sub mnuEnd5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEnd5.Click
-        MatchOver("A", "Match Abandoned", True)
         WriteLine("Comment,T," & mnuEnd5.Text.Trim, "")
+        MatchOver("A", "Match Abandoned", True)
     End Sub
     Private Sub mnuEnd6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEnd6.Click
-        MatchOver("A", "Stopped Tracking", True)
         WriteLine("Comment,T," & mnuEnd6.Text.Trim, "")
+        MatchOver("A", "Stopped Tracking", True)
     End Sub
 
 
@@ -701,7 +701,7 @@ Partial Public Class frmTT
 
     Private Sub mnuNewWindow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuNewWindow.Click
 
-        System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(AppFolder & "\" & AppName & " PC.exe") With {.WindowStyle = System.Diagnostics.ProcessWindowStyle.Normal, .Arguments = "None N"})
+        System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(System.IO.Path.Combine(AppFolder, AppName & " PC.exe")) With {.WindowStyle = System.Diagnostics.ProcessWindowStyle.Normal, .Arguments = "None N"})
 
     End Sub
 
@@ -709,7 +709,7 @@ Partial Public Class frmTT
 
         ' The match path is quoted so a path with spaces reaches the new process as a single
         ' argument.
-        System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(AppFolder & "\" & AppName & " PC.exe") With {.WindowStyle = System.Diagnostics.ProcessWindowStyle.Normal, .Arguments = """" & MatchFileName & """ N"})
+        System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(System.IO.Path.Combine(AppFolder, AppName & " PC.exe")) With {.WindowStyle = System.Diagnostics.ProcessWindowStyle.Normal, .Arguments = """" & MatchFileName & """ N"})
 
     End Sub
 

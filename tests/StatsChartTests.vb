@@ -72,6 +72,10 @@ Public Class StatsChartTests
                Handle(frmStatsM, "btnApplyFilter_Click")
                Assert.Equal("2nd Set Stats", frmStatsM.lblStatus.Text)
                Assert.Equal("1|2|1 / 0|0 / 0|1|0|0 / 0|1 / 0|0|0|67%|", Row(frmStatsM))
+               Handle(frmStatsM, "mnuPlayerFilter_Click")
+               frmStatsM.chkPlayerT.Checked = False
+               Handle(frmStatsM, "btnApplyFilter_Click")
+               Assert.Equal({"2nd Set Stats", "", "2"}, {frmStatsM.lblStatus.Text, frmStatsM.lblPlayer1.Text, frmStatsM.lblTotPointsWonO.Text})
                frmStatsM.Close()
                Assert.True(frmTTM.Visible)
            End Sub)

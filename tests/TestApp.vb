@@ -23,6 +23,11 @@ Friend Module TestApp
         UiThread.IsBackground = True
         UiThread.SetApartmentState(ApartmentState.STA)
         UiThread.Start()
+        ' Mono hangs on shutdown while forms are left open: close them on their thread first.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                           If Started Then Run(Sub() Application.ExitThread())
+                                                           Work.CompleteAdding()
+                                                       End Sub
     End Sub
 
     ''' <summary>Runs Body on the forms' thread and rethrows what it throws.</summary>
