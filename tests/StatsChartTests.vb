@@ -45,6 +45,8 @@ Public Class StatsChartTests
         File.WriteAllLines(FileName, Lines)
         frmNewMatchM.cmbSetsPerMatch.Text = "3"
         frmNewMatchM.cmbGamesPerSet.Text = "4"
+        ' The new-match screen is the bottom of the screens' stack, as when a match is closed.
+        FormDepth = 0
         CommandLineArgs = New String() {FileName, "N"}
         MatchFileName = ""
         Handle(frmNewMatchM, "tmrCheckForFile_Tick")

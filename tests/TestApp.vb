@@ -23,11 +23,6 @@ Friend Module TestApp
         UiThread.IsBackground = True
         UiThread.SetApartmentState(ApartmentState.STA)
         UiThread.Start()
-        ' Mono hangs on shutdown while forms are left open: close them on their thread first.
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
-                                                           If Started Then Run(Sub() Application.ExitThread())
-                                                           Work.CompleteAdding()
-                                                       End Sub
     End Sub
 
     ''' <summary>Runs Body on the forms' thread and rethrows what it throws.</summary>
@@ -58,7 +53,7 @@ Friend Module TestApp
     End Sub
 
     Private Sub Start()
-        AppFolder = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+        AppFolder = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location)
         AppName = "CalneRen"
         VersionNumber = "1.0.0"
         AppDataFolder = DataFolder
