@@ -24,13 +24,9 @@ Public Class NewMatchTests
     Sub AMatchFileNamedOnTheCommandLineOpensWithItsScore()
         UI(Sub()
                Dim FileName As String = DataFolder & "/Opened.ptf"
-               File.WriteAllLines(FileName, {"Match Details,Alice,Beth,15-Mar-2025,Practice Match,Hard,Indoor,Round 1,", "Start Time,10:00:00", "Server,T",
+               OpenMatchFile(FileName, {"Match Details,Alice,Beth,15-Mar-2025,Practice Match,Hard,Indoor,Round 1,", "Start Time,10:00:00", "Server,T",
                    "Point,T,15,,10:00:21", "Point,T,30,,10:01:10", "Point,O,30,15,10:01:45", "Point,T,40,15,10:02:06", "Point,T,G,15,10:02:38", "Game,T,1,0,10:02:39",
                    "Point,O,,15,10:03:00"})
-               CommandLineArgs = New String() {FileName, "N"}
-               MatchFileName = ""
-               Handle(frmNewMatchM, "tmrCheckForFile_Tick")
-               CommandLineArgs = New String() {"None", "N"}
                Assert.Equal(FileName, MatchFileName)
                Assert.Equal("Alice", frmTTM.lblPlayerT.Text)
                Assert.Equal("1", frmTTM.txtSetT1.Text)

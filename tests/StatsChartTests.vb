@@ -42,14 +42,9 @@ Public Class StatsChartTests
             "Shot,O,Return,First Return,165.5,22.75,Winner,110.25,290.5", "Point,O,,30,10:21:40",
             "Shot,T,Serve,First Serve,132.67,305.33,Ace,80.5,110.25,,10:22:00", "Point,T,15,30,10:22:01"})
         Dim FileName As String = FolderName & "\Alice_Beth_Stats.ptf"
-        File.WriteAllLines(FileName, Lines)
         frmNewMatchM.cmbSetsPerMatch.Text = "3"
         frmNewMatchM.cmbGamesPerSet.Text = "4"
-        ' The new-match screen is the bottom of the screens' stack, as when a match is closed.
-        FormDepth = 0
-        CommandLineArgs = New String() {FileName, "N"}
-        MatchFileName = ""
-        Handle(frmNewMatchM, "tmrCheckForFile_Tick")
+        OpenMatchFile(FileName, Lines)
     End Sub
 
     Private Function Row(Stats As frmStats) As String

@@ -93,6 +93,15 @@ Friend Module TestApp
         Target.GetType().GetMethod(Handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Target, New Object() {Target, If(Args, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>Writes a match file and opens it as the program does when started with its path.</summary>
+    Friend Sub OpenMatchFile(FileName As String, Records As IEnumerable(Of String))
+        File.WriteAllLines(FileName, Records)
+        CommandLineArgs = New String() {FileName, "N"}
+        MatchFileName = ""
+        Handle(frmNewMatchM, "tmrCheckForFile_Tick")
+        CommandLineArgs = New String() {"None", "N"}
+    End Sub
+
     ''' <summary>Starts a singles match from the new-match screen and returns its file's lines.</summary>
     Friend Function StartMatch(PlayerT As String, PlayerO As String, Optional FirstSetT As String = "0", Optional FirstSetO As String = "0") As String()
         With frmNewMatchM
