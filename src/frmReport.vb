@@ -77,6 +77,8 @@ Public Class frmReport
         Dim FinalLeft As Short
         Dim DeltaY As Short
         Dim StrFormat As New StringFormat
+        ' Unclipped, as Mono's printer graphics otherwise drop text drawn into a rectangle.
+        StrFormat.FormatFlags = StringFormatFlags.NoClip
         ' frmPlaceTL is a 1x1 marker at the page's top-left corner and moves with the panels when
         ' the MDI client scrolls. Subtracting its position turns client coordinates into page
         ' coordinates. Example: with the marker at x -30, a panel at client x 50 prints at x 80.
@@ -115,7 +117,7 @@ Public Class frmReport
                         Case ContentAlignment.BottomLeft, ContentAlignment.BottomCenter, ContentAlignment.BottomRight
                             DeltaY = lbl.Height - LabHeight
                         Case ContentAlignment.MiddleLeft, ContentAlignment.MiddleCenter, ContentAlignment.MiddleRight
-                            DeltaY = lbl.Height - LabHeight / 2
+                            DeltaY = (lbl.Height - LabHeight) / 2
                         Case Else
                             DeltaY = 0
                     End Select
@@ -281,6 +283,7 @@ Public Class frmReport
                 frm = Nothing
             End If
         Next
+        CurrentForm = Nothing
 
         UncheckMenus(mnuView.MenuItems)
         UncheckMenus(mnuLoadLayout.MenuItems)
