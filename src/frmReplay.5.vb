@@ -318,11 +318,8 @@ Partial Public Class frmReplay
 
     Private Sub Ball_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Ball.Paint
 
-        ' The serve marker is drawn at a fixed small size, so BallSize is put back afterwards.
-        Dim tempBallsize As Short = BallSize
-        BallSize = CShort(5.0F * cs * cf)
-        DrawBall(eventArgs.Graphics, "In", 0, 0, 0)
-        BallSize = tempBallsize
+        ' The serve marker is drawn at a fixed small size.
+        DrawBall(eventArgs.Graphics, "In", 0, 0, CShort(5.0F * cs * cf))
 
     End Sub
 

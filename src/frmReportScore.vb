@@ -87,13 +87,8 @@ Public Class frmReportScore
     End Sub
 
     Private Sub Ball_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Ball.Paint
-        ' Drawn as frmTT's serve marker: BallSize is overridden for this small control only.
-        Dim tempBallsize As Short = BallSize
-
-        BallSize = CShort(5.0F * cs * cf)
-        DrawBall(e.Graphics, "In", 0, 0, 0)
-
-        BallSize = tempBallsize
+        ' Drawn as frmTT's serve marker, at its fixed small size.
+        DrawBall(e.Graphics, "In", 0, 0, CShort(5.0F * cs * cf))
     End Sub
 
     Private Sub frmReportScore_Resize(sender As Object, e As EventArgs) Handles Me.Resize
