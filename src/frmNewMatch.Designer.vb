@@ -343,7 +343,7 @@
         '
         'MainMenu1
         '
-        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuFile, Me.mnuZoom, Me.mnuBW})
+        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuFile, Me.mnuZoom})
         '
         'mnuFile
         '
@@ -369,7 +369,7 @@
         'mnuZoom
         '
         Me.mnuZoom.Index = 1
-        Me.mnuZoom.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuZoomSmall, Me.mnuZoomMedium, Me.mnuZoomLarge, Me.MenuItem2, Me.mnuZoomFullScreen})
+        Me.mnuZoom.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuZoomSmall, Me.mnuZoomMedium, Me.mnuZoomLarge, Me.MenuItem2, Me.mnuZoomFullScreen, Me.mnuBW})
         resources.ApplyResources(Me.mnuZoom, "mnuZoom")
         '
         'mnuZoomSmall
@@ -399,7 +399,7 @@
         '
         'mnuBW
         '
-        Me.mnuBW.Index = 2
+        Me.mnuBW.Index = 5
         resources.ApplyResources(Me.mnuBW, "mnuBW")
         '
         'tmrDelay

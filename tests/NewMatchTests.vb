@@ -36,6 +36,49 @@ Public Class NewMatchTests
     End Sub
 
     <Fact>
+    Sub AnOpenedMatchCountsFirstServesAndDoubleFaultsAsTheyWerePlayed()
+        UI(Sub()
+               OpenMatchFile(DataFolder & "/Serves.ptf", {"Match Details,Alice,Beth,15-Mar-2025,Practice Match,Hard,Outdoor,Round 1,", "Start Time,10:00:00", "Server,O",
+                   "Shot,O,Serve,First Serve,107.33,14.67,In,150.5,200.25,,10:00:20", "Point,O,,15,10:00:30",
+                   "Shot,O,Serve,First Serve,132.67,14.67,Out,212.5,120.75,,10:00:45", "Shot,O,Serve,Second Serve,132.67,14.67,Netted,160.25,160.5,,10:00:55", "Point,T,15,15,10:00:56"})
+               Assert.Equal({"50%", "1"}, {frmTTM.lblFirstServePctO.Text, frmTTM.lblDoubleFaultsO.Text})
+           End Sub)
+    End Sub
+
+    <Fact>
+    Sub AnOpenedMatchTakesTheColoursAndViewItsFileHolds()
+        UI(Sub()
+               OpenMatchFile(DataFolder & "/Colours.ptf", {"Match Details,Alice,Beth,15-Mar-2025,Practice Match,Hard,Outdoor,Round 1,", "Text Color,Black",
+                   "Court Color,DarkSlateGray,DarkSlateGray", "Line Color,Black", "Court View,90"})
+               Dim Seen = {FormColour, LabelColour, LineColour}
+               Dim SideOn As Boolean = Not Portrait
+               Portrait = True
+               Assert.Equal({Color.DarkSlateGray, Color.Black, Color.Black}, Seen)
+               Assert.True(SideOn)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Sub AOneSetTenPointTieBreakMatchEndsAtTenPointsNotSeven()
+        UI(Sub()
+               frmNewMatchM.cmbSetsPerMatch.SelectedItem = "1"
+               frmNewMatchM.cmbLastSetFormat.SelectedItem = "10-Only"
+               Dim Lines As New List(Of String) From {"Match Details,Gina,Hana,15-Mar-2025,Practice Match,Hard,Outdoor,Round 1,", "Start Time,10:00:00", "Server,T"}
+               For Point As Integer = 1 To 7
+                   Lines.Add("Point,T," & Point & ",0,10:01:00")
+               Next
+               OpenMatchFile(DataFolder & "/TieBreak.ptf", Lines)
+               Dim AtSeven As String = frmTTM.lblPtsT.Text
+               Lines.AddRange({"Point,T,8,0,10:02:00", "Point,T,9,0,10:02:00", "Point,T,10,0,10:02:00"})
+               OpenMatchFile(DataFolder & "/TieBreak.ptf", Lines)
+               frmNewMatchM.cmbSetsPerMatch.SelectedItem = "3"
+               frmNewMatchM.cmbLastSetFormat.SelectedIndex = 0
+               Assert.Equal("7", AtSeven)
+               Assert.Contains("Winner", ReasonEnded)
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub TheLicenceCheckLimitsTheEvaluationKeyAndRefusesOthers()
         UI(Sub()
                CheckOKtoRun(KeyE, "", VersionNumber, False)
