@@ -594,11 +594,12 @@ Partial Module [Global]
 
     ''' <summary>
     ''' This is the inverse of DecodeKeyChars. Text already holding a token such as &lt;CM&gt; would
-    ''' not round-trip, which the Multi-Line Setting check refuses. Only CR LF pairs are encoded; a
-    ''' lone CR or LF passes through.
+    ''' not round-trip, which the Multi-Line Setting check refuses. Every line break, a CR LF pair
+    ''' or a lone CR or LF (a Mono text box gives LF alone), is encoded as &lt;NL&gt;, which
+    ''' DecodeKeyChars turns back into CR LF.
     ''' </summary>
     Friend Function EncodeKeyChars(ByVal Chars As String) As String
-        Chars = Chars.Replace(vbCrLf, NewLineRep)
+        Chars = Chars.Replace(vbCrLf, NewLineRep).Replace(vbCr, NewLineRep).Replace(vbLf, NewLineRep)
         Chars = Chars.Replace(",", CommaRep)
         Chars = Chars.Replace(";", SemiColanRep)
         Chars = Chars.Replace("¬", BarRep)

@@ -72,4 +72,18 @@ Public Class ReportTests
            End Sub)
     End Sub
 
+    <Fact>
+    Sub AMatchSummaryOfTwoLinesIsSavedOnOneLineAndReadBack()
+        UI(Sub()
+               StartScoring("Kim", "Lea")
+               Handle(frmTTM, "mnuSummary_Click")
+               ' A Mono text box gives line feeds alone.
+               frmReportTextM.txtText.Text = "First line" & vbLf & "Second line"
+               Handle(frmReportTextM, "mnuSave_Click")
+               Handle(frmTTM, "mnuSummary_Click")
+               Assert.Equal({"First line", "Second line"}, frmReportTextM.txtText.Lines)
+               Handle(frmReportTextM, "mnuSave_Click")
+           End Sub)
+    End Sub
+
 End Class
