@@ -202,8 +202,9 @@ Partial Module [Global]
                                 End If
                                 If (Val(sa(2)) + Val(sa(3)) + MissedUnknownPointsInGame) Mod 6 = 0 Then TNearEnd = Not TNearEnd
                         End Select
-                    ElseIf MissedUnknownPointsInGame > 0 Then
-                        MissedUnknownPointsInGame -= 1
+                    ElseIf sa(1) = "?" Then
+                        ' The count is reset when a game ends, so the labels are restored even at 0.
+                        If MissedUnknownPointsInGame > 0 Then MissedUnknownPointsInGame -= 1
                         If Not (sa(2)).EndsWith("T") Then
                             .lblPtsT.Text = sa(2)
                             .lblPtsO.Text = sa(3)

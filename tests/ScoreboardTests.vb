@@ -83,6 +83,20 @@ Public Class ScoreboardTests
     End Sub
 
     <Fact>
+    Sub UndoAfterAMissedGameToNobodyRestoresTheScore()
+        UI(Sub()
+               StartScoring("Gina", "Hana")
+               Score("O")
+               Dim Before = Lines()
+               Handle(frmTTM, "mnuMissedGameNotKnown_Click")
+               Handle(frmTTM, "mnuUndo_Click")
+               Assert.Equal(Before, Lines())
+               Assert.Equal({"", "15"}, {frmTTM.lblPtsT.Text, frmTTM.lblPtsO.Text})
+               Assert.False(DeuceCourt)
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub RenameMovesTheMatchFileAndUpdatesItsDetails()
         UI(Sub()
                StartMatch("Ann & Bea", "Cat & Dee")
