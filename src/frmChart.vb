@@ -134,8 +134,9 @@ Public Class frmChart
 
         btnOptions.Top = CInt(tmpPicture.Top + tmpPicture.Height / 2 - btnOptions.Height / 2)
 
+        ' The key stands above O's serve and return row, drawn at the foot of pnlChart.
         If pnlKey.Visible = True Then
-            pnlKey.Top = CInt(lblPlayerO1.Top - pnlKey.Height - 5 * cs)
+            pnlKey.Top = CInt(pnlChart.Bottom - BallSize * 2 - 2 * cs - pnlKey.Height - 5 * cs)
             pnlKey.Left = CInt(Me.ClientSize.Width / 2 - pnlKey.Width / 2)
         End If
 
@@ -951,7 +952,7 @@ Jump:
                                                 Or chkFirstServes.Checked = True _
                                                 Or chkSecondServes.Checked = True _
                                                 Or chkWinners.Checked = True) Then
-                pnlKey.Top = CInt(lblPlayerO1.Top - BallSize * 2 - 4 - pnlKey.Height)
+                pnlKey.Top = CInt(pnlChart.Bottom - 2 * cs - BallSize * 2 - 4 - pnlKey.Height)
                 pnlKey.Left = CInt(Me.ClientSize.Width / 2 - pnlKey.Width / 2)
                 pnlKey.Show()
             Else
