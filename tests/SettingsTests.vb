@@ -98,4 +98,18 @@ Public Class SettingsTests
            End Sub)
     End Sub
 
+    <Fact>
+    Sub TextsComeFromTheResourceOfTheLanguageChosen()
+        UI(Sub()
+               ' What Main does with the setting Language,fr: the UI culture picks the resGeneral.
+               Dim Before = Threading.Thread.CurrentThread.CurrentUICulture
+               Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("fr")
+               Try
+                   Assert.Equal("Garder ce match ?", GetResString("Keep this Match?"))
+               Finally
+                   Threading.Thread.CurrentThread.CurrentUICulture = Before
+               End Try
+           End Sub)
+    End Sub
+
 End Class
