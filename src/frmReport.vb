@@ -5,6 +5,7 @@ Public Class frmReport
     Private LayoutName As String
     Private LastForm As Form
     Private CurrentForm As Form
+    Private SelectedAt As Point
     Private StartMove As Boolean
     Private PageCount As Short
     Private sb() As String
@@ -1024,6 +1025,10 @@ Public Class frmReport
             ctl = CType(sender, Control)
             frm = CType(ctl.Parent, Form)
         End If
+        ' Borders and shifts made under a still pointer raise enter events on what lies beneath it,
+        ' so nothing changes until the pointer has moved since the last selection. Closing and the
+        ' menus pass the page or its marker to deselect, which always runs.
+        If sender IsNot Me AndAlso sender IsNot frmPlaceTL AndAlso Cursor.Position = SelectedAt Then Exit Sub
 
         If Not CurrentForm Is Nothing Then
             If CurrentForm Is frm Then Exit Sub
@@ -1092,6 +1097,11 @@ Public Class frmReport
                 Next
 
                 frm.Activate()
+                SelectedAt = Cursor.Position
+            Else
+                ' The page forgets where the last panel was selected, so a pointer back on that
+                ' spot selects it again.
+                SelectedAt = Nothing
             End If
         End If
 

@@ -48,6 +48,38 @@ Public Class ReportTests
            End Sub)
     End Sub
 
+    ''' <summary>The pointer entering a panel or the page, as their MouseEnter events report it.</summary>
+    Private Shared Sub Enter(Target As Form)
+        GetType(Control).GetMethod("OnMouseEnter", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Opens the report on an empty page and adds Count panels with an Edit menu item.</summary>
+    Private Shared Function AddPanels(Item As Func(Of frmReport, MenuItem), Count As Integer) As Form()
+        StartScoring("Ivy", "Jo")
+        CallShowForm(frmTTM, "frmReport")
+        Pick(frmReportM.mnuFile, frmReportM.mnuNewLayout)
+        For n = 1 To Count
+            Pick(frmReportM.mnuEdit, Item(frmReportM))
+        Next
+        Return frmReportM.MdiChildren.Where(Function(Panel) Panel.Name <> "frmReportBackground").ToArray()
+    End Function
+
+    <Fact>
+    Sub OverlappingPanelsStayAsTheyAreUnderAStillPointer()
+        UI(Sub()
+               Dim Scores = AddPanels(Function(Report) Report.mnuAddScore, 2)
+               Cursor.Position = New Point(300, 300)
+               Enter(Scores(0))
+               Dim Placed = {Scores(0).Bounds, Scores(1).Bounds}
+               Enter(Scores(1))
+               Assert.Equal(Placed, {Scores(0).Bounds, Scores(1).Bounds})
+               Cursor.Position = New Point(301, 300)
+               Enter(Scores(1))
+               Assert.Equal(FormBorderStyle.Sizable, Scores(1).FormBorderStyle)
+               ScoreboardTests.Answering("No", Sub() frmReportM.Close())
+           End Sub)
+    End Sub
+
     <Fact>
     Sub TheMatchSummaryAndAPlayerProfileAreSavedWithTheirKeywordsReplaced()
         UI(Sub()

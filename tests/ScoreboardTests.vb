@@ -7,7 +7,7 @@ Public Class ScoreboardTests
     ''' would, after typing Typed into an input box. The boxes these jobs always show are answered,
     ''' so none waits for a click that never comes.
     ''' </summary>
-    Private Shared Sub Answering(Answer As String, Body As Action, Optional Typed As String = Nothing)
+    Friend Shared Sub Answering(Answer As String, Body As Action, Optional Typed As String = Nothing)
         Dim Clicker As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Clicker.Tick, Sub()
                                      For Each Box As Form In Application.OpenForms
