@@ -1043,6 +1043,7 @@ Public Class frmReport
                 ' removed.
                 CurrentForm.Top += TopAdj
                 CurrentForm.Left += LeftAdj
+                Dim OuterSize As Size = CurrentForm.Size
                 ' These panel types get a size grip when selected. When deselected, chart
                 ' scrollbars and the stretch button are hidden, and text panels have their
                 ' keywords processed again.
@@ -1068,6 +1069,9 @@ Public Class frmReport
                 Else
                     CurrentForm.FormBorderStyle = FormBorderStyle.None
                 End If
+                ' Putting the border on keeps the outer size, so taking it off keeps it too (Mono
+                ' adds the border to it), or the panel grows with every hover.
+                CurrentForm.Size = OuterSize
             End If
         End If
 

@@ -81,6 +81,22 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Sub APanelKeepsItsSizeOverRepeatedHovers()
+        UI(Sub()
+               Dim Score As Form = AddPanels(Function(Report) Report.mnuAddScore, 1)(0)
+               Enter(frmReportM)
+               Dim Placed As Size = Score.Size
+               For x = 300 To 301
+                   Cursor.Position = New Point(x, 300)
+                   Enter(Score)
+                   Enter(frmReportM)
+               Next
+               Assert.Equal(Placed, Score.Size)
+               ScoreboardTests.Answering("No", Sub() frmReportM.Close())
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub TheMatchSummaryAndAPlayerProfileAreSavedWithTheirKeywordsReplaced()
         UI(Sub()
                StartScoring("Kim", "Lea")
