@@ -1273,8 +1273,14 @@ Public Class frmReport
             mnuUnlock_Click(sender, e)
             LoadOpenMenu()
             SetPageMenus()
-            ' Reloads the layout so its panels take their locked, borderless form.
-            If Not FormIsClosing Then LoadLayout(LayoutName)
+            ' Reloads the layout so its panels take their locked, borderless form, in place of the
+            ' panels on the page, which would otherwise stay beside them and be saved twice.
+            If Not FormIsClosing Then
+                Current = LayoutName
+                ClearLayout()
+                LayoutName = Current
+                LoadLayout(LayoutName)
+            End If
         Else
             LayoutName = Current
         End If

@@ -97,6 +97,18 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Sub SaveAsThenSaveStoresEachPanelOnce()
+        UI(Sub()
+               AddPanels(Function(Report) Report.mnuAddScore, 1)
+               ScoreboardTests.Answering("OK", Sub() Pick(frmReportM.mnuFile, frmReportM.mnuSaveLayoutAs), "Once")
+               Pick(frmReportM.mnuFile, frmReportM.mnuSaveLayout)
+               Assert.Equal(2, Split(ReadSetting("Report Page Layout", "Once"), "frmReportScore").Length)
+               DeleteSetting("Report Page Layout", "Once")
+               frmReportM.Close()
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub TheMatchSummaryAndAPlayerProfileAreSavedWithTheirKeywordsReplaced()
         UI(Sub()
                StartScoring("Kim", "Lea")
