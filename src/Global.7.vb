@@ -364,9 +364,7 @@ Partial Module [Global]
     End Sub
 
     Friend Sub Arrow(Optional ByVal frm As Form = Nothing)
-        If frm Is Nothing OrElse Not frm.IsMdiChild Then
-            Cursor.Current = Cursors.Default
-        End If
+        Cursor.Current = Cursors.Default
     End Sub
     Friend Sub Hglass()
         Cursor.Current = Cursors.WaitCursor
