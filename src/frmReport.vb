@@ -144,10 +144,10 @@ Public Class frmReport
                     End Select
                     Dim RecTxt As New Rectangle(OffsetX + OffsetLeft + frm.Left + ctl.Left, OffsetY + OffsetTop + frm.Top + ctl.Top, ctl.Width + 1, ctl.Height)
                     If txt.BorderStyle = BorderStyle.FixedSingle Or txt.BorderStyle = BorderStyle.Fixed3D Then
-                        e.Graphics.DrawRectangle(New Pen(Color.Black, 1), RecTxt)
                         If txt.BackColor.Equals(Color.White) Then
                             e.Graphics.FillRectangle(Brushes.White, RecTxt)
                         End If
+                        e.Graphics.DrawRectangle(New Pen(Color.Black, 1), RecTxt)
                     End If
                     Dim flr As New RectangleF(RecTxt.X + FinalLeft, RecTxt.Y + DeltaY, ctl.Width + 5, ctl.Height + 2)
                     e.Graphics.DrawString(txt.Text, txt.Font, BrushERB, flr, StrFormat)
