@@ -328,8 +328,8 @@ Public Class frmReport
         Else
             Width = (ReportPageSettings.PaperSize.Width + 13) * cf
             Height = ReportPageSettings.PaperSize.Height * cf + SystemInformation.CaptionHeight + SystemInformation.MenuHeight + StatusBar1.Height + 13 * cf
-            If ReportPageSettings.PaperSize.Width * cf + SystemInformation.CaptionHeight + SystemInformation.MenuHeight + StatusBar1.Height + 13 * cf >= Screen.PrimaryScreen.WorkingArea.Width Or _
-               ReportPageSettings.PaperSize.Width + 13 * cf >= Screen.PrimaryScreen.WorkingArea.Height Then
+            If ReportPageSettings.PaperSize.Height * cf + SystemInformation.CaptionHeight + SystemInformation.MenuHeight + StatusBar1.Height + 13 * cf >= Screen.PrimaryScreen.WorkingArea.Height Or _
+               (ReportPageSettings.PaperSize.Width + 13) * cf >= Screen.PrimaryScreen.WorkingArea.Width Then
                 WindowState = FormWindowState.Maximized
             End If
 
