@@ -5,6 +5,7 @@ Public Class frmReport
     Private LayoutName As String
     Private LastForm As Form
     Private CurrentForm As Form
+    Private SelectedAt As Point
     Private StartMove As Boolean
     Private PageCount As Short
     Private sb() As String
@@ -143,10 +144,10 @@ Public Class frmReport
                     End Select
                     Dim RecTxt As New Rectangle(OffsetX + OffsetLeft + frm.Left + ctl.Left, OffsetY + OffsetTop + frm.Top + ctl.Top, ctl.Width + 1, ctl.Height)
                     If txt.BorderStyle = BorderStyle.FixedSingle Or txt.BorderStyle = BorderStyle.Fixed3D Then
-                        e.Graphics.DrawRectangle(New Pen(Color.Black, 1), RecTxt)
                         If txt.BackColor.Equals(Color.White) Then
                             e.Graphics.FillRectangle(Brushes.White, RecTxt)
                         End If
+                        e.Graphics.DrawRectangle(New Pen(Color.Black, 1), RecTxt)
                     End If
                     Dim flr As New RectangleF(RecTxt.X + FinalLeft, RecTxt.Y + DeltaY, ctl.Width + 5, ctl.Height + 2)
                     e.Graphics.DrawString(txt.Text, txt.Font, BrushERB, flr, StrFormat)
@@ -327,8 +328,8 @@ Public Class frmReport
         Else
             Width = (ReportPageSettings.PaperSize.Width + 13) * cf
             Height = ReportPageSettings.PaperSize.Height * cf + SystemInformation.CaptionHeight + SystemInformation.MenuHeight + StatusBar1.Height + 13 * cf
-            If ReportPageSettings.PaperSize.Width * cf + SystemInformation.CaptionHeight + SystemInformation.MenuHeight + StatusBar1.Height + 13 * cf >= Screen.PrimaryScreen.WorkingArea.Width Or _
-               ReportPageSettings.PaperSize.Width + 13 * cf >= Screen.PrimaryScreen.WorkingArea.Height Then
+            If ReportPageSettings.PaperSize.Height * cf + SystemInformation.CaptionHeight + SystemInformation.MenuHeight + StatusBar1.Height + 13 * cf >= Screen.PrimaryScreen.WorkingArea.Height Or _
+               (ReportPageSettings.PaperSize.Width + 13) * cf >= Screen.PrimaryScreen.WorkingArea.Width Then
                 WindowState = FormWindowState.Maximized
             End If
 
@@ -1024,6 +1025,10 @@ Public Class frmReport
             ctl = CType(sender, Control)
             frm = CType(ctl.Parent, Form)
         End If
+        ' Borders and shifts made under a still pointer raise enter events on what lies beneath it,
+        ' so nothing changes until the pointer has moved since the last selection. Closing and the
+        ' menus pass the page or its marker to deselect, which always runs.
+        If sender IsNot Me AndAlso sender IsNot frmPlaceTL AndAlso Cursor.Position = SelectedAt Then Exit Sub
 
         If Not CurrentForm Is Nothing Then
             If CurrentForm Is frm Then Exit Sub
@@ -1038,6 +1043,7 @@ Public Class frmReport
                 ' removed.
                 CurrentForm.Top += TopAdj
                 CurrentForm.Left += LeftAdj
+                Dim OuterSize As Size = CurrentForm.Size
                 ' These panel types get a size grip when selected. When deselected, chart
                 ' scrollbars and the stretch button are hidden, and text panels have their
                 ' keywords processed again.
@@ -1063,6 +1069,9 @@ Public Class frmReport
                 Else
                     CurrentForm.FormBorderStyle = FormBorderStyle.None
                 End If
+                ' Putting the border on keeps the outer size, so taking it off keeps it too (Mono
+                ' adds the border to it), or the panel grows with every hover.
+                CurrentForm.Size = OuterSize
             End If
         End If
 
@@ -1092,6 +1101,11 @@ Public Class frmReport
                 Next
 
                 frm.Activate()
+                SelectedAt = Cursor.Position
+            Else
+                ' The page forgets where the last panel was selected, so a pointer back on that
+                ' spot selects it again.
+                SelectedAt = Nothing
             End If
         End If
 
@@ -1259,8 +1273,14 @@ Public Class frmReport
             mnuUnlock_Click(sender, e)
             LoadOpenMenu()
             SetPageMenus()
-            ' Reloads the layout so its panels take their locked, borderless form.
-            If Not FormIsClosing Then LoadLayout(LayoutName)
+            ' Reloads the layout so its panels take their locked, borderless form, in place of the
+            ' panels on the page, which would otherwise stay beside them and be saved twice.
+            If Not FormIsClosing Then
+                Current = LayoutName
+                ClearLayout()
+                LayoutName = Current
+                LoadLayout(LayoutName)
+            End If
         Else
             LayoutName = Current
         End If
