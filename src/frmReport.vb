@@ -1118,24 +1118,26 @@ Public Class frmReport
     End Sub
 
     ''' <summary>
+    ''' Mono's printer graphics place text in points, whatever the page unit, so the page is drawn
+    ''' on a bitmap of it, three pixels a unit, and the bitmap is printed.
+    ''' </summary>
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Using Page As New Bitmap(e.PageBounds.Width * 3, e.PageBounds.Height * 3)
+            Page.SetResolution(100, 100)
+            Using g As Graphics = Graphics.FromImage(Page)
+                g.ScaleTransform(3, 3)
+                DrawPage(New System.Drawing.Printing.PrintPageEventArgs(g, e.MarginBounds, e.PageBounds, e.PageSettings))
+            End Using
+            e.Graphics.DrawImage(Page, 0, 0, e.PageBounds.Width, e.PageBounds.Height)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Prints the page with every panel at its position relative to frmPlaceTL. Shot diagrams and
     ''' match charts are drawn from their bitmaps and ball symbols from the key panels, then labels
     ''' and text boxes through DrawControls. The markers are skipped.
     ''' </summary>
-    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        ' Mono's printer graphics place text in points, whatever the page unit, so the page is
-        ' drawn on a bitmap of it, three pixels a unit, and the bitmap is printed.
-        If Not TypeOf sender Is Bitmap Then
-            Using Page As New Bitmap(e.PageBounds.Width * 3, e.PageBounds.Height * 3)
-                Page.SetResolution(100, 100)
-                Using g As Graphics = Graphics.FromImage(Page)
-                    g.ScaleTransform(3, 3)
-                    PrintDocument1_PrintPage(Page, New System.Drawing.Printing.PrintPageEventArgs(g, e.MarginBounds, e.PageBounds, e.PageSettings))
-                End Using
-                e.Graphics.DrawImage(Page, 0, 0, e.PageBounds.Width, e.PageBounds.Height)
-            End Using
-            Exit Sub
-        End If
+    Private Sub DrawPage(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim frm As Form
         Dim OffsetY As Short = frmPlaceTL.Top * -1
         Dim OffsetX As Short = frmPlaceTL.Left * -1
