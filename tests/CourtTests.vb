@@ -75,6 +75,21 @@ Public Class CourtTests
     End Sub
 
     <Fact>
+    Sub AReopenedFileThatEndedOnAFirstServeFaultGoesOnAtTheSecondServe()
+        UI(Sub()
+               OpenMatchFile(DataFolder & "/Fault.ptf", {"Match Details,Cora,Dina,15-Mar-2025,Practice Match,Hard,Outdoor,Round 1,", "Start Time,10:00:00", "Server,T", "Player Ends,T",
+                   "Shot,T,Serve,First Serve,0.5,0.94,Out,0.9,0.1,,10:00:20"})
+               If frmTTM.mnuScoreOnly.Checked Then Handle(frmTTM, "mnuScoreOnly_Click")
+               UpdateSetting("Auto Tap Delay", "0;Use;Use;Fix", "", False)
+               Handle(frmTTM, "btnContinue_Click")
+               Tap(230, 20)
+               Assert.StartsWith("Shot,T,Serve,Second Serve,", Line(1))
+               Assert.Equal("1", frmTTM.lblDoubleFaultsT.Text)
+               Handle(frmGraphicalM, "mnuShowScore_Click")
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub AMissedPointIsWrittenAndScored()
         UI(Sub()
                OpenCourt()

@@ -46,6 +46,17 @@ Public Class NewMatchTests
     End Sub
 
     <Fact>
+    Sub AReopenedMatchKeepsItsStartingSets()
+        UI(Sub()
+               StartScoring("Alice", "Beth", "6", "3")
+               Dim Live = {SetsT, SetsO}
+               OpenMatchFile(MatchFileName, File.ReadAllLines(MatchFileName))
+               Assert.Equal({1S, 0S}, Live)
+               Assert.Equal(Live, {SetsT, SetsO})
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub AnOpenedMatchTakesTheColoursAndViewItsFileHolds()
         UI(Sub()
                OpenMatchFile(DataFolder & "/Colours.ptf", {"Match Details,Alice,Beth,15-Mar-2025,Practice Match,Hard,Outdoor,Round 1,", "Text Color,Black",
