@@ -1035,14 +1035,14 @@ Public Class frmReport
             ' The page form and markers never gain or lose borders.
             If CurrentForm.Name = "frmReport" Or CurrentForm.Name = "frmReportBackground" Then
             Else
-                If mnuAlignToGrid.Checked Then AlignFormToGrid(CurrentForm)
                 For Each ctl In CurrentForm.Controls
                     If ctl.Name = "btnOptions" Then ctl.Hide() : Exit For
                 Next
                 ' Reverses the shift made when this panel was selected, before its border is
-                ' removed.
+                ' removed, and then snaps it to the grid.
                 CurrentForm.Top += TopAdj
                 CurrentForm.Left += LeftAdj
+                If mnuAlignToGrid.Checked Then AlignFormToGrid(CurrentForm)
                 Dim OuterSize As Size = CurrentForm.Size
                 ' These panel types get a size grip when selected. When deselected, chart
                 ' scrollbars and the stretch button are hidden, and text panels have their

@@ -389,7 +389,8 @@ Partial Public Class frmShotAnalyse
 
             size1.Width = Me.ClientSize.Width
             size1.Height = CInt(CourtHeight + lblPlayerT1.Height + lblSets.Height + txtNarrative.Height + intExtraHeight + FontBHeight / 2)
-            Me.ClientSize = size1
+            ' Set through the outer size, as Mono's client size adds a border the panel may lack.
+            Me.Size = Me.Size - Me.ClientSize + size1
             ' Keeps the options button vertically centred on the court.
             btnOptions.Top = CInt(CourtHeight / 2 - btnOptions.Height / 2)
         End If

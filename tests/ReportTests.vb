@@ -97,6 +97,35 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Sub APanelLeftAfterAHoverStandsOnTheGrid()
+        UI(Sub()
+               Dim Score As Form = AddPanels(Function(Report) Report.mnuAddScore, 1)(0)
+               Cursor.Position = New Point(300, 300)
+               Enter(frmReportM)
+               Enter(Score)
+               Enter(frmReportM)
+               Assert.Equal(New Point(0, 0), New Point(Score.Left Mod 10, Score.Top Mod 10))
+               ScoreboardTests.Answering("No", Sub() frmReportM.Close())
+           End Sub)
+    End Sub
+
+    <Fact>
+    Sub AShotDiagramKeepsItsSizeOverLayoutLoads()
+        UI(Sub()
+               AddPanels(Function(Report) Report.mnuAddShotDiag, 1)
+               ' Save As loads the layout back.
+               ScoreboardTests.Answering("OK", Sub() Pick(frmReportM.mnuFile, frmReportM.mnuSaveLayoutAs), "Sizes")
+               Dim Loaded As Size = frmReportM.MdiChildren.Single(Function(Panel) Panel.Name = "frmShotAnalyse").Size
+               Pick(frmReportM.mnuFile, frmReportM.mnuSaveLayout)
+               Pick(frmReportM.mnuFile, frmReportM.mnuNewLayout)
+               ViewPage("Sizes")
+               Assert.Equal(Loaded, frmReportM.MdiChildren.Single(Function(Panel) Panel.Name = "frmShotAnalyse").Size)
+               DeleteSetting("Report Page Layout", "Sizes")
+               frmReportM.Close()
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub SaveAsThenSaveStoresEachPanelOnce()
         UI(Sub()
                AddPanels(Function(Report) Report.mnuAddScore, 1)
