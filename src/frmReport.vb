@@ -1142,8 +1142,7 @@ Public Class frmReport
         Dim OffsetY As Short = frmPlaceTL.Top * -1
         Dim OffsetX As Short = frmPlaceTL.Left * -1
         Dim CourtRect As New Rectangle(0, 0, CourtWidth, CourtHeight)
-        Dim TL, TR, BL As Point
-        Dim DestArray As Point()
+        Dim TL As Point
 
 
         ' Only full colour fills the page background; the other modes leave the paper as it is.
@@ -1155,15 +1154,10 @@ Public Class frmReport
                     Dim shot As frmShotAnalyse = CType(frm, frmShotAnalyse)
                     TL.X = OffsetX + frm.Left
                     TL.Y = OffsetY + frm.Top
-                    TR.X = OffsetX + frm.Left + CourtWidth
-                    TR.Y = OffsetY + frm.Top
-                    BL.X = OffsetX + frm.Left
-                    BL.Y = OffsetY + frm.Top + CourtHeight
-                    ' The three points are the destination's top-left, top-right and bottom-left
-                    ' corners, so the court area of the bitmap is drawn at CourtWidth by
-                    ' CourtHeight.
-                    DestArray = {TL, TR, BL}
-                    e.Graphics.DrawImage(shot.DrawBmap, DestArray, CourtRect, GraphicsUnit.Pixel)
+                    ' The court area of the bitmap is drawn at CourtWidth by CourtHeight, into a
+                    ' rectangle, as libgdiplus leaves the page's scale out of the corner-points
+                    ' overload.
+                    e.Graphics.DrawImage(shot.DrawBmap, New Rectangle(TL.X, TL.Y, CourtWidth, CourtHeight), CourtRect, GraphicsUnit.Pixel)
                     If shot.mnuDisplayShotKey.Checked Then
                         With shot
                             ' Each ball is drawn a third of the way across its key box.
@@ -1172,20 +1166,16 @@ Public Class frmReport
                             DrawBall(e.Graphics, "Ace", OffsetX + frm.Left + .pnlKey.Left + .p3.Left + .p3.Width / 3, OffsetY + frm.Top + .pnlKey.Top + .p3.Top, 0)
                             DrawBall(e.Graphics, "Out", OffsetX + frm.Left + .pnlKey.Left + .p4.Left + .p4.Width / 3, OffsetY + frm.Top + .pnlKey.Top + .p4.Top, 0)
                             DrawBall(e.Graphics, "Let", OffsetX + frm.Left + .pnlKey.Left + .p5.Left + .p5.Width / 3, OffsetY + frm.Top + .pnlKey.Top + .p5.Top, 0)
+                            DrawBall(e.Graphics, "Out Pressing", OffsetX + frm.Left + .pnlKey.Left + .p6.Left + .p6.Width / 3, OffsetY + frm.Top + .pnlKey.Top + .p6.Top, 0)
                         End With
                     End If
                 Case "frmChart"
                     Dim Mch As frmChart = CType(frm, frmChart)
                     TL.X = OffsetX + frm.Left
                     TL.Y = OffsetY + frm.Top
-                    TR.X = OffsetX + frm.Left + frm.Width
-                    TR.Y = OffsetY + frm.Top
-                    BL.X = OffsetX + frm.Left
-                    BL.Y = OffsetY + frm.Top + frm.Height
-                    DestArray = {TL, TR, BL}
 
                     ' The visible part of the chart's bitmap is stretched to the panel's size.
-                    e.Graphics.DrawImage(Mch.DrawBmap, DestArray, Mch.DrawBmapVisible, GraphicsUnit.Pixel)
+                    e.Graphics.DrawImage(Mch.DrawBmap, New Rectangle(TL, frm.Size), Mch.DrawBmapVisible, GraphicsUnit.Pixel)
                     If Mch.mnuDisplayShotKey.Checked Then
                         With Mch
                             DrawBall(e.Graphics, "In", OffsetX + frm.Left + .pnlKey.Left + .p1.Left + .p1.Width / 3, OffsetY + frm.Top + .pnlKey.Top + .p1.Top, 0)
@@ -1193,6 +1183,7 @@ Public Class frmReport
                             DrawBall(e.Graphics, "Ace", OffsetX + frm.Left + .pnlKey.Left + .p3.Left + .p3.Width / 3, OffsetY + frm.Top + .pnlKey.Top + .p3.Top, 0)
                             DrawBall(e.Graphics, "Out", OffsetX + frm.Left + .pnlKey.Left + .p4.Left + .p4.Width / 3, OffsetY + frm.Top + .pnlKey.Top + .p4.Top, 0)
                             DrawBall(e.Graphics, "Let", OffsetX + frm.Left + .pnlKey.Left + .p5.Left + .p5.Width / 3, OffsetY + frm.Top + .pnlKey.Top + .p5.Top, 0)
+                            DrawBall(e.Graphics, "Out Pressing", OffsetX + frm.Left + .pnlKey.Left + .p6.Left + .p6.Width / 3, OffsetY + frm.Top + .pnlKey.Top + .p6.Top, 0)
                         End With
                     End If
                 Case "frmShotKey"
@@ -1203,6 +1194,7 @@ Public Class frmReport
                         DrawBall(e.Graphics, "Ace", OffsetX + frm.Left + .p3.Left + .p3.Width / 3, OffsetY + frm.Top + .p3.Top, 0)
                         DrawBall(e.Graphics, "Out", OffsetX + frm.Left + .p4.Left + .p4.Width / 3, OffsetY + frm.Top + .p4.Top, 0)
                         DrawBall(e.Graphics, "Let", OffsetX + frm.Left + .p5.Left + .p5.Width / 3, OffsetY + frm.Top + .p5.Top, 0)
+                        DrawBall(e.Graphics, "Out Pressing", OffsetX + frm.Left + .p6.Left + .p6.Width / 3, OffsetY + frm.Top + .p6.Top, 0)
                     End With
             End Select
             If frm.Name <> "frmReportBackground" Then
@@ -1429,8 +1421,9 @@ Public Class frmReport
         dlg.PageSettings.Margins.Bottom = MarginB
 
         ' The margins are divided by this factor before the dialog and, after a unit conversion,
-        ' multiplied by it again afterwards. The two steps must stay paired for metric regions.
-        If System.Globalization.RegionInfo.CurrentRegion.IsMetric() Then
+        ' multiplied by it again afterwards. The two steps must stay paired for metric regions,
+        ' and are left out under Mono, whose dialog converts the margins itself.
+        If System.Globalization.RegionInfo.CurrentRegion.IsMetric() AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
             dlg.PageSettings.Margins.Left /= 0.39380952380952383
             dlg.PageSettings.Margins.Right /= 0.39380952380952383
             dlg.PageSettings.Margins.Top /= 0.39380952380952383
@@ -1449,7 +1442,7 @@ Public Class frmReport
                 End If
                 RepositionForm()
                 ResizeForm()
-                If System.Globalization.RegionInfo.CurrentRegion.IsMetric() Then
+                If System.Globalization.RegionInfo.CurrentRegion.IsMetric() AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
                     dlg.PageSettings.Margins = System.Drawing.Printing.PrinterUnitConvert.Convert(dlg.PageSettings.Margins, System.Drawing.Printing.PrinterUnit.ThousandthsOfAnInch, System.Drawing.Printing.PrinterUnit.HundredthsOfAMillimeter)
                     dlg.PageSettings.Margins.Left *= 0.39380952380952383
                     dlg.PageSettings.Margins.Right *= 0.39380952380952383
@@ -1476,7 +1469,13 @@ Public Class frmReport
             PrintDocument1.DefaultPageSettings = (ReportPageSettings)
             dlg = New PrintPreviewDialog()
             dlg.Document = PrintDocument1
+            ' Mono's preview prints through a controller left on the document by a print dialog
+            ' (a real job) or an earlier preview (a blank page), so it is given none, and the
+            ' controller is put back afterwards.
+            Dim Controller As System.Drawing.Printing.PrintController = PrintDocument1.PrintController
+            PrintDocument1.PrintController = Nothing
             dlg.ShowDialog()
+            PrintDocument1.PrintController = Controller
         Catch ex As Exception
             MessageBox.Show(GetResString("Failed to Print") & " Preview: " & ex.Message, AppName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

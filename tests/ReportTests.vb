@@ -108,6 +108,42 @@ Public Class ReportTests
            End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Opens Page Setup and clicks its OK button, as the user would, after reading the left margin
+    ''' box and typing Typed into it if given. Returns the box's text as the dialog showed it.
+    ''' </summary>
+    Private Shared Function PageSetupLeftMargin(Optional Typed As String = Nothing) As String
+        Dim Shown As String = Nothing
+        Dim Clicker As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Clicker.Tick, Sub()
+                                     For Each Box As Form In Application.OpenForms
+                                         If Not Box.Modal Then Continue For
+                                         Dim Margin As Control = Box.Controls.Find("textbox_left", True)(0)
+                                         Shown = Margin.Text
+                                         If Typed IsNot Nothing Then Margin.Text = Typed
+                                         GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Box.Controls.Find("button_ok", True)(0), New Object() {EventArgs.Empty})
+                                         Exit Sub
+                                     Next
+                                 End Sub
+        Clicker.Start()
+        Try
+            Pick(frmReportM.mnuFile, frmReportM.mnuPageSetup)
+        Finally
+            Clicker.Dispose()
+        End Try
+        Return Shown
+    End Function
+
+    <Fact>
+    Sub PageSetupMarginsStayAsSetOverRepeatedOpens()
+        UI(Sub()
+               AddPanels(Function(Report) Report.mnuAddScore, 1)
+               PageSetupLeftMargin("10")
+               Assert.Equal({"10", "10"}, {PageSetupLeftMargin(), PageSetupLeftMargin()})
+               ScoreboardTests.Answering("No", Sub() frmReportM.Close())
+           End Sub)
+    End Sub
+
     <Fact>
     Sub TheMatchSummaryAndAPlayerProfileAreSavedWithTheirKeywordsReplaced()
         UI(Sub()
