@@ -134,9 +134,10 @@ Public Class frmChart
 
         btnOptions.Top = CInt(tmpPicture.Top + tmpPicture.Height / 2 - btnOptions.Height / 2)
 
-        ' The key stands above O's serve and return row, drawn at the foot of pnlChart.
+        ' The key stands above O's serve and return row, drawn at the foot of pnlChart, or at
+        ' Full Screen above lblPlayerO1.
         If pnlKey.Visible = True Then
-            pnlKey.Top = CInt(pnlChart.Bottom - BallSize * 2 - 2 * cs - pnlKey.Height - 5 * cs)
+            pnlKey.Top = CInt(Math.Min(pnlChart.Bottom, lblPlayerO1.Top) - BallSize * 2 - 2 * cs - pnlKey.Height - 5 * cs)
             pnlKey.Left = CInt(Me.ClientSize.Width / 2 - pnlKey.Width / 2)
         End If
 
@@ -427,12 +428,12 @@ Public Class frmChart
     End Sub
 
     ''' <summary>
-    ''' Grows the form to fit the chart, capped by the screen's working area. MDI children and
-    ''' maximised forms keep their size.
+    ''' Grows the form to fit the chart, capped by the screen's working area. MDI children,
+    ''' maximised forms and the Full Screen zoom keep their size.
     ''' </summary>
     Private Sub SetDefaultSize()
         'dont attempt to resize page when it is an MDI child
-        If Me.IsMdiChild = True Or Me.WindowState = FormWindowState.Maximized Then GoTo Jump
+        If Me.IsMdiChild = True Or Me.WindowState = FormWindowState.Maximized Or frmNewMatchM.mnuZoomFullScreen.Checked Then GoTo Jump
         'set h and w accordingly
         If pnlChart.Width + 20 * cs > CourtWidth Then
             If pnlChart.Width < (Screen.GetWorkingArea(Me).Width - Me.Left) - 100 * cs Then
@@ -723,7 +724,7 @@ Jump:
                         Select Case sa(2)
                             Case "Serve", "Return"
                                 'sets up the dimentions of the image
-                                If WindowState = System.Windows.Forms.FormWindowState.Normal Or MaximisedOnThisForm Then
+                                If (WindowState = System.Windows.Forms.FormWindowState.Normal And Not frmNewMatchM.mnuZoomFullScreen.Checked) Or IsMdiChild Or MaximisedOnThisForm Then
                                     'if the matchscore is in normal size it measures up the matchscore and place it nicely on the screen
                                     If sa(1).Substring(0, 1) = "T" Then
                                         DestRect.Y = 1
@@ -952,7 +953,7 @@ Jump:
                                                 Or chkFirstServes.Checked = True _
                                                 Or chkSecondServes.Checked = True _
                                                 Or chkWinners.Checked = True) Then
-                pnlKey.Top = CInt(pnlChart.Bottom - 2 * cs - BallSize * 2 - 4 - pnlKey.Height)
+                pnlKey.Top = CInt(Math.Min(pnlChart.Bottom, lblPlayerO1.Top) - 2 * cs - BallSize * 2 - 4 - pnlKey.Height)
                 pnlKey.Left = CInt(Me.ClientSize.Width / 2 - pnlKey.Width / 2)
                 pnlKey.Show()
             Else

@@ -53,6 +53,12 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
                     Dim At As New Point(Offset.X + Child.Left, Offset.Y + Child.Top)
                     Child.DrawToBitmap(Image, New Rectangle(At, Child.Size))
                     DrawControls(Child, Image, At)
+                    ' A panel's FixedSingle frame, which Mono's DrawToBitmap also leaves out.
+                    If TypeOf Child Is Panel AndAlso DirectCast(Child, Panel).BorderStyle = BorderStyle.FixedSingle Then
+                        Using Frame As Graphics = Graphics.FromImage(Image)
+                            Frame.DrawRectangle(Pens.Black, At.X, At.Y, Child.Width - 1, Child.Height - 1)
+                        End Using
+                    End If
                 End If
             Next
         End Sub

@@ -83,4 +83,35 @@ Public Class StatsChartTests
            End Sub)
     End Sub
 
+    <Fact>
+    Sub ChartAtFullScreenShowsBothServeRowsWithTheKeyAboveTheSecond()
+        Dim Top As Integer = -1, Foot As Integer, Clear As Integer, Height As Integer
+        UI(Sub()
+               OpenMatch()
+               Handle(frmTTM, "mnuZoomFullScreen_Click")
+               Handle(frmTTM, "mnuGraph_Click")
+               Application.DoEvents()
+               ' The first and last bitmap rows drawn on are T's serve row and the foot of O's,
+               ' given here as the window's client coordinates.
+               With frmChartM
+                   For y = 0 To .DrawBmap.Height - 1
+                       For x = 0 To .DrawBmap.Width - 1 Step 2
+                           If .DrawBmap.GetPixel(x, y).ToArgb() <> FormColour.ToArgb() Then
+                               If Top < 0 Then Top = y + .pnlChart.Top
+                               Foot = y + .pnlChart.Top
+                               Exit For
+                           End If
+                       Next
+                   Next
+                   ' O's serve row, two balls high, must start below the key.
+                   Clear = If(.pnlKey.Visible, .pnlKey.Bottom + 2 * BallSize, Integer.MaxValue)
+                   Height = .ClientSize.Height
+                   .Close()
+               End With
+               Handle(frmTTM, "mnuZoomMedium_Click")
+           End Sub)
+        Assert.InRange(Top, 0, Foot)
+        Assert.InRange(Foot, Clear, Height - 1)
+    End Sub
+
 End Class
