@@ -460,4 +460,19 @@ Partial Module [Global]
 
     End Sub
 
+    ''' <summary>
+    ''' Mono's printer graphics place text in points, whatever the page unit, so Draw draws the
+    ''' page on a bitmap of it, three pixels a unit, and the bitmap is printed.
+    ''' </summary>
+    Friend Sub PrintOnBitmap(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal Draw As Action(Of Graphics))
+        Using Page As New Bitmap(e.PageBounds.Width * 3, e.PageBounds.Height * 3)
+            Page.SetResolution(100, 100)
+            Using g As Graphics = Graphics.FromImage(Page)
+                g.ScaleTransform(3, 3)
+                Draw(g)
+            End Using
+            e.Graphics.DrawImage(Page, 0, 0, e.PageBounds.Width, e.PageBounds.Height)
+        End Using
+    End Sub
+
 End Module

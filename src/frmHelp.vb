@@ -101,22 +101,17 @@ Public Class frmHelp
 
         Dim CharFitted, LineFitted As Integer
 
-        ' Mono's printer graphics place text in points, whatever the page unit, so the text is
-        ' measured and drawn on a bitmap of the page, three pixels a unit, and the bitmap printed.
-        Dim Page As New Bitmap(e.PageBounds.Width * 3, e.PageBounds.Height * 3)
-        Page.SetResolution(100, 100)
-        Dim g As Graphics = Graphics.FromImage(Page)
-        g.ScaleTransform(3, 3)
-        ' count the characters that fit on the page
-        g.MeasureString(Mid(txtHelp.Text, PageNumber + 1), MyFont, _
-          New SizeF(PaperWidth, PaperHeight), x, _
-          CharFitted, LineFitted)
-        ' print it
-        g.DrawString(Mid(txtHelp.Text, PageNumber + 1), MyFont, _
-          Brushes.Black, PrintableArea, x)
-        g.Dispose()
-        e.Graphics.DrawImage(Page, 0, 0, e.PageBounds.Width, e.PageBounds.Height)
-        Page.Dispose()
+        ' The text is measured and drawn on the page bitmap, as Mono's printer graphics place
+        ' text in points.
+        PrintOnBitmap(e, Sub(g)
+                             ' count the characters that fit on the page
+                             g.MeasureString(Mid(txtHelp.Text, PageNumber + 1), MyFont, _
+                               New SizeF(PaperWidth, PaperHeight), x, _
+                               CharFitted, LineFitted)
+                             ' print it
+                             g.DrawString(Mid(txtHelp.Text, PageNumber + 1), MyFont, _
+                               Brushes.Black, PrintableArea, x)
+                         End Sub)
         ' move on by the number of characters fitted on the page
         PageNumber += CharFitted
 

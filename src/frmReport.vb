@@ -1117,19 +1117,8 @@ Public Class frmReport
 
     End Sub
 
-    ''' <summary>
-    ''' Mono's printer graphics place text in points, whatever the page unit, so the page is drawn
-    ''' on a bitmap of it, three pixels a unit, and the bitmap is printed.
-    ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Using Page As New Bitmap(e.PageBounds.Width * 3, e.PageBounds.Height * 3)
-            Page.SetResolution(100, 100)
-            Using g As Graphics = Graphics.FromImage(Page)
-                g.ScaleTransform(3, 3)
-                DrawPage(New System.Drawing.Printing.PrintPageEventArgs(g, e.MarginBounds, e.PageBounds, e.PageSettings))
-            End Using
-            e.Graphics.DrawImage(Page, 0, 0, e.PageBounds.Width, e.PageBounds.Height)
-        End Using
+        PrintOnBitmap(e, Sub(g) DrawPage(New System.Drawing.Printing.PrintPageEventArgs(g, e.MarginBounds, e.PageBounds, e.PageSettings)))
     End Sub
 
     ''' <summary>
