@@ -174,7 +174,9 @@ Partial Module [Global]
                     Else
                         SetOver("O", DoWrite)
                     End If
-                Else
+                ElseIf n = 1 Or CInt(sa(n)) + CInt(sa(n + 1)) <> 0 Then
+                    ' A later 0-0 set keeps the tie-break that the sets before it left, such as
+                    ' the deciding set's.
                     CheckForTieBreak()
                 End If
             Next n

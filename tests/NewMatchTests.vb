@@ -46,13 +46,51 @@ Public Class NewMatchTests
     End Sub
 
     <Fact>
-    Sub AReopenedMatchKeepsItsStartingSets()
+    Sub AReopenedMatchKeepsItsFormatAndStartingSets()
+        Dim Live As Object(), Reopened As Object()
         UI(Sub()
+               frmNewMatchM.cmbSetsPerMatch.SelectedItem = "5"
+               frmNewMatchM.txtSetT2.Text = "6" : frmNewMatchM.txtSetO2.Text = "4"
                StartScoring("Alice", "Beth", "6", "3")
-               Dim Live = {SetsT, SetsO}
+               Score("TTO")
+               Live = {SetsT, SetsO, SetsPerMatch, ReasonEnded, frmTTM.lblPtsT.Text, frmTTM.lblPtsO.Text}
+               ' The program started again with the file: its screen is back at best of three.
+               frmNewMatchM.cmbSetsPerMatch.SelectedItem = "3"
+               frmNewMatchM.txtSetT2.Text = "0" : frmNewMatchM.txtSetO2.Text = "0"
                OpenMatchFile(MatchFileName, File.ReadAllLines(MatchFileName))
-               Assert.Equal({1S, 0S}, Live)
-               Assert.Equal(Live, {SetsT, SetsO})
+               Reopened = {SetsT, SetsO, SetsPerMatch, ReasonEnded, frmTTM.lblPtsT.Text, frmTTM.lblPtsO.Text}
+               frmNewMatchM.cmbSetsPerMatch.SelectedItem = "3"
+           End Sub)
+        Assert.Equal(New Object() {2S, 0S, 5S, "", "30", "15"}, Live)
+        Assert.Equal(Live, Reopened)
+    End Sub
+
+    <Fact>
+    Sub AMatchStartedAtOneSetEachPlaysItsTenPointLastSetAsATieBreak()
+        Dim Last As String = ""
+        UI(Sub()
+               frmNewMatchM.cmbLastSetFormat.SelectedItem = "10-Only"
+               frmNewMatchM.txtSetT2.Text = "4" : frmNewMatchM.txtSetO2.Text = "6"
+               StartScoring("Alice", "Beth", "6", "4")
+               Score("T")
+               Last = File.ReadAllLines(MatchFileName).Last()
+               frmNewMatchM.cmbLastSetFormat.SelectedIndex = 0
+               frmNewMatchM.txtSetT2.Text = "0" : frmNewMatchM.txtSetO2.Text = "0"
+           End Sub)
+        Assert.StartsWith("Point,T,1T,0T,", Last)
+    End Sub
+
+    <Fact>
+    Sub ADeclinedOverwriteLeavesTheOldFileOutOfTheMatch()
+        UI(Sub()
+               Dim Kept As String = FolderName & "\Carol_Dana_" & Format(frmNewMatchM.DTPicker.Value, frmNewMatchM.DTPicker.CustomFormat) & ".ptf"
+               File.WriteAllText(Kept, "Match Details,Carol,Dana,Kept,")
+               MatchFileName = ""
+               frmNewMatchM.txtPlayerT.Text = "Carol"
+               frmNewMatchM.txtPlayerO.Text = "Dana"
+               ScoreboardTests.Answering("No", Sub() Handle(frmNewMatchM, "btnStart_Click"))
+               Assert.Equal("", MatchFileName)
+               Assert.Equal("Match Details,Carol,Dana,Kept,", File.ReadAllText(Kept))
            End Sub)
     End Sub
 
