@@ -6,8 +6,9 @@ Partial Public Class frmShotAnalyse
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Lays out the name, set and narrative labels and the shot key for the current window state,
-    ''' resizes a normal window to fit them, then redraws the court and shots into DrawBmap.
+    ''' Lays out the name, set and narrative labels and the shot key for the current window state
+    ''' (the Full Screen zoom outside a report page counts as maximised, as Mono reads it back as
+    ''' Normal), resizes a normal window to fit them, then redraws the court and shots into DrawBmap.
     ''' </summary>
     Private Sub LoadShots(ByVal e As System.Windows.Forms.PaintEventArgs, ByVal FirstPass As Boolean)
 
@@ -19,10 +20,11 @@ Partial Public Class frmShotAnalyse
 
         Hglass()
         btnOptions.Enabled = False
+        Dim Maximised As Boolean = Me.WindowState = FormWindowState.Maximized Or (frmNewMatchM.mnuZoomFullScreen.Checked And Not IsMdiChild)
 
         If mnuShowNames.Checked Then
 
-            If Me.WindowState = FormWindowState.Normal Then
+            If Not Maximised Then
                 lblPlayerT1.Top = CourtHeight
                 lblPlayerT1.TextAlign = ContentAlignment.TopCenter
 
@@ -91,7 +93,7 @@ Partial Public Class frmShotAnalyse
                 If chkSet5.Checked And chkSet5.Enabled Then lblSets.Text &= " 5"
                 lblSets.Text &= ") "
 
-                If Me.WindowState = FormWindowState.Maximized Then
+                If Maximised Then
                     lblSets.Left = 0
                 Else
                     lblSets.Left = CInt(0 + co)
@@ -141,7 +143,7 @@ Partial Public Class frmShotAnalyse
                     lblSets.Text &= ")"
                 End If
 
-                If Me.WindowState = FormWindowState.Maximized Then
+                If Maximised Then
                     lblSets.Left = 0
                 Else
                     lblSets.Left = CInt(0 + co)
@@ -309,7 +311,7 @@ Partial Public Class frmShotAnalyse
             ' entries with FontRHeight 16 gives CInt(52.8) = 53.
             txtNarrative.Height = CInt((intShots + 0.3) * FontRHeight)
 
-            If Me.WindowState = FormWindowState.Maximized Then
+            If Maximised Then
                 ' In a maximised window the narrative and sets summary are centred together
                 ' vertically within the court height. The width stops half a line width short of
                 ' tramlineleft.
@@ -337,7 +339,7 @@ Partial Public Class frmShotAnalyse
         Dim intExtraHeight As Int16
         intExtraHeight = 0
 
-        If Me.WindowState = FormWindowState.Normal Then
+        If Not Maximised Then
 
 
             If mnuDisplayShotKey.Checked Then
@@ -383,7 +385,7 @@ Partial Public Class frmShotAnalyse
         ' Only a normal window is resized to fit its content. For example, a court of 600 with
         ' labels 20, 0 and 53, an extra of 4 and FontBHeight 16 gives a client height of 685. The
         ' width is left unchanged.
-        If Me.WindowState = FormWindowState.Normal Then
+        If Not Maximised Then
 
             Dim size1 As New System.Drawing.Size
 

@@ -58,4 +58,25 @@ Public Class ShotAnalyseTests
            End Sub)
     End Sub
 
+    <Fact>
+    Sub AtFullScreenTheNamesNarrativeAndKeyStandInsideTheWindowAfterApply()
+        Dim Client, Names, Narrative, Key As Rectangle
+        UI(Sub()
+               Handle(frmTTM, "mnuZoomFullScreen_Click")
+               Dim Form = OpenShotAnalysis()
+               Client = Form.ClientRectangle
+               Handle(Form, "btnApplyFilter_Click")
+               Form.Refresh()
+               Names = Form.lblPlayerT1.Bounds
+               Narrative = Form.txtNarrative.Bounds
+               Key = Form.pnlKey.Bounds
+               Handle(Form, "mnuExit_Click")
+               Handle(frmTTM, "mnuZoomMedium_Click")
+           End Sub)
+        ' As in a maximised window, the bottom-aligned names' lower edge sits cs below the court.
+        Assert.True(Client.Contains(Names.Location), Names.ToString)
+        Assert.True(Client.Contains(Narrative), Narrative.ToString)
+        Assert.True(Client.Contains(Key), Key.ToString)
+    End Sub
+
 End Class
