@@ -71,4 +71,19 @@ Public Class ReplayTests
            End Sub)
     End Sub
 
+    <Fact>
+    Sub BothNamesStandOutFromTheirBoxesOnGrassBeforeAndAfterBlackAndWhite()
+        UI(Sub()
+               OpenMatchFile(DataFolder & "/Grass.ptf", SampleFirstGame.Select(Function(Line) Line.Replace(",Hard,", ",Grass,")))
+               Handle(frmTTM, "mnuReplay_Click")
+               For Click = 0 To 2
+                   If Click > 0 Then Handle(frmReplayM, "mnuBW_Click")
+                   For Each Name In {frmReplayM.lblPlayerT1, frmReplayM.lblPlayerO1}
+                       Assert.True(Math.Abs(Name.ForeColor.GetBrightness() - Name.BackColor.GetBrightness()) > 0.25, Name.Text & " after " & Click & " clicks")
+                   Next
+               Next
+               Handle(frmReplayM, "mnuExit_Click")
+           End Sub)
+    End Sub
+
 End Class
