@@ -33,7 +33,8 @@ Partial Public Class frmReplay
         lblPlayerT2.Visible = Doubles : lblPlayerO2.Visible = Doubles
         lblPlayerT1.ForeColor = PlayerT1Colour : lblPlayerT2.ForeColor = PlayerT2Colour
         lblPlayerO1.ForeColor = PlayerO1Colour : lblPlayerO2.ForeColor = PlayerO2Colour
-        ' The first name has the court's label colour, so it stands on the court colour; the others' colours are read on white.
+        ' The first name has the court's label colour, so its box takes the court colour; the
+        ' other names' colours are read on white.
         pnlNames1.BackColor = FormColour : lblPlayerT2.BackColor = Color.White : pnlNames2.BackColor = Color.White
 
     End Sub
