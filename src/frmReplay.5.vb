@@ -113,7 +113,7 @@ Partial Public Class frmReplay
             If frmNewMatchM.mnuZoomFullScreen.Checked Then
                 SetZoom("Full Screen", Me)
                 ScaleForm(Me, ScaleReduceFactor, ScaleReduceFactor * cs)
-                SetFormSize(Me, Me.WindowState = FormWindowState.Maximized)
+                SetFormSize(Me, Maximised)
             End If
         Else
             mnuLineColour.Enabled = False
@@ -127,6 +127,16 @@ Partial Public Class frmReplay
         DoLoad = True
 
     End Sub
+
+    ''' <summary>
+    ''' True when the layout is the maximised one: the window is maximised, or the Full Screen zoom
+    ''' is on outside a report page, as Mono reads that window's state back as Normal.
+    ''' </summary>
+    Private ReadOnly Property Maximised As Boolean
+        Get
+            Return WindowState = FormWindowState.Maximized Or (frmNewMatchM.mnuZoomFullScreen.Checked And Not IsMdiChild)
+        End Get
+    End Property
 
     Private Sub frmReplay_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
@@ -144,9 +154,13 @@ Partial Public Class frmReplay
             PositionButtons()
             ' A normal window grows to show the narratives, the score, the buttons and the key
             ' below the court.
-            If WindowState = FormWindowState.Normal Then
+            If Not Maximised Then
                 pnlKey.Top = pnlButtons.Top + pnlButtons.Height + 5 * cs
                 ClientSize = New Size(ClientSize.Width, IIf(pnlKey.Visible, pnlKey.Top + pnlKey.Height, pnlButtons.Top + pnlButtons.Height) + 5 * cs)
+            Else
+                ' A maximised window keeps its size, so the key stands below the score, inside the
+                ' court's height.
+                pnlKey.Top = pnlScore.Top + pnlScore.Height + 5 * cs
             End If
         End If
         If Not DrawBmap Is Nothing Then eventArgs.Graphics.DrawImage(DrawBmap, 0, 0)
@@ -225,7 +239,7 @@ Partial Public Class frmReplay
 
         ' p1 to p6 show the balls for these outcomes, in this order.
         Dim Outcome As String = Choose(Val(CType(eventSender, Control).Name.Substring(1)), "In", "Serve Winner", "Ace", "Out", "Let", "Out Pressing")
-        DrawBall(eventArgs.Graphics, Outcome, 0, 0, IIf(WindowState = FormWindowState.Maximized, BallSize * ScaleReduceFactor, BallSize))
+        DrawBall(eventArgs.Graphics, Outcome, 0, 0, IIf(Maximised, BallSize * ScaleReduceFactor, BallSize))
 
     End Sub
 

@@ -86,4 +86,22 @@ Public Class ReplayTests
            End Sub)
     End Sub
 
+    <Fact>
+    Sub AtFullScreenTheButtonsAndKeyStandInsideTheWindowClearOfTheNarrative()
+        Dim Client, Buttons, Key, Narrative As Rectangle
+        UI(Sub()
+               Handle(frmTTM, "mnuZoomFullScreen_Click")
+               Dim Replay = OpenReplay()
+               Client = Replay.ClientRectangle
+               Buttons = Replay.pnlButtons.Bounds
+               Key = Replay.pnlKey.Bounds
+               Narrative = Replay.lblServeNarrative.Bounds
+               Handle(Replay, "mnuExit_Click")
+               Handle(frmTTM, "mnuZoomMedium_Click")
+           End Sub)
+        For Each Panel In {Buttons, Key}
+            Assert.True(Client.Contains(Panel) And Not Panel.IntersectsWith(Narrative), Panel.ToString & " " & Narrative.ToString)
+        Next
+    End Sub
+
 End Class
