@@ -1,6 +1,7 @@
 ' Stand-in for Microsoft.VisualBasic.PowerPacks.Printing.PrintForm, which can't be had here.
 ' It carries only the members the forms use: Print draws the form as it stands on screen onto
-' a PrintDocument page and prints it with the printer settings and print action given.
+' a PrintDocument page, scaled down to the margins if larger, and prints it with the printer
+' settings and print action given.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Drawing.Printing
@@ -32,7 +33,11 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
                     Document.PrinterSettings.PrintFileName = PrintFileName
                 End If
                 Document.DocumentName = DocumentName
-                AddHandler Document.PrintPage, Sub(sender, e) e.Graphics.DrawImage(Image, e.MarginBounds.Location)
+                ' An image larger than the margins is scaled down into them, keeping its proportions.
+                AddHandler Document.PrintPage, Sub(sender, e)
+                                                   Dim Fit As Single = Math.Min(1, Math.Min(e.MarginBounds.Width / Image.Width, e.MarginBounds.Height / Image.Height))
+                                                   e.Graphics.DrawImage(Image, e.MarginBounds.X, e.MarginBounds.Y, Image.Width * Fit, Image.Height * Fit)
+                                               End Sub
                 If PrintAction = PrintAction.PrintToPreview Then
                     Using Preview As New PrintPreviewDialog()
                         Preview.Document = Document
