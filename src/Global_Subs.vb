@@ -475,4 +475,12 @@ Partial Module [Global]
         End Using
     End Sub
 
+    ''' <summary>
+    ''' True when a court form takes its maximised layout: the window is maximised, or the Full
+    ''' Screen zoom is on outside a report page, as Mono reads that window's state back as Normal.
+    ''' </summary>
+    Friend Function LaidOutMaximised(ByVal frm As Form) As Boolean
+        Return frm.WindowState = FormWindowState.Maximized Or (frmNewMatchM.mnuZoomFullScreen.Checked And Not frm.IsMdiChild)
+    End Function
+
 End Module

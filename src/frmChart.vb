@@ -433,7 +433,7 @@ Public Class frmChart
     ''' </summary>
     Private Sub SetDefaultSize()
         'dont attempt to resize page when it is an MDI child
-        If Me.IsMdiChild = True Or Me.WindowState = FormWindowState.Maximized Or frmNewMatchM.mnuZoomFullScreen.Checked Then GoTo Jump
+        If Me.IsMdiChild = True Or LaidOutMaximised(Me) Then GoTo Jump
         'set h and w accordingly
         If pnlChart.Width + 20 * cs > CourtWidth Then
             If pnlChart.Width < (Screen.GetWorkingArea(Me).Width - Me.Left) - 100 * cs Then

@@ -27,7 +27,7 @@ Partial Public Class frmReplay
     End Sub
 
     Private Sub PositionButtons()
-        If Not Maximised Then
+        If Not LaidOutMaximised(Me) Then
             If mnuShowName.Checked Then
                 pnlButtons.Top = pnlScore.Top + pnlScore.Height + 5 * cs
             ElseIf mnuShowComments.Checked Then

@@ -705,7 +705,7 @@ Partial Public Class frmReplay
 
         ' In a normal window the narratives sit just below the court. Otherwise they sit four font
         ' rows above the area between pnlScore and btnOptions.
-        If Not Maximised Then 'No full screen video playback has occured
+        If Not LaidOutMaximised(Me) Then 'No full screen video playback has occured
             MarginForNarrative = CourtHeight + 2 * cs
 
         Else 'Window state is larger than default window state

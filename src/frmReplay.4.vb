@@ -85,7 +85,7 @@ Partial Public Class frmReplay
     Private Sub frmReplay_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
 
         If HandleResize(Me, True) Then
-            If Maximised Then
+            If LaidOutMaximised(Me) Then
                 ' The layout shrinks by 0.6 when maximised and grows by 1/0.6 otherwise, so a
                 ' 100-pixel size becomes 60 and then returns to 100.
                 ScaleForm(Me, ScaleReduceFactor, ScaleReduceFactor * cs)
@@ -98,7 +98,7 @@ Partial Public Class frmReplay
             End If
             lblServeNarrative.Height = CInt(Fix(FontRHeight)) : lblReturnNarrative.Height = CInt(Fix(FontRHeight))
             lblShotNarrative.Height = CInt(Fix(FontRHeight))
-            SetFormSize(Me, Maximised)
+            SetFormSize(Me, LaidOutMaximised(Me))
             ' The bitmap is rebuilt after SetFormSize so it matches the new court size, with co
             ' added on each side.
             DrawBmap = New Bitmap(CInt(CourtWidth + 2 * co), CInt(Fix(CourtHeight)), Me.CreateGraphics)

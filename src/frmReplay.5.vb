@@ -113,7 +113,7 @@ Partial Public Class frmReplay
             If frmNewMatchM.mnuZoomFullScreen.Checked Then
                 SetZoom("Full Screen", Me)
                 ScaleForm(Me, ScaleReduceFactor, ScaleReduceFactor * cs)
-                SetFormSize(Me, Maximised)
+                SetFormSize(Me, LaidOutMaximised(Me))
             End If
         Else
             mnuLineColour.Enabled = False
@@ -127,16 +127,6 @@ Partial Public Class frmReplay
         DoLoad = True
 
     End Sub
-
-    ''' <summary>
-    ''' True when the layout is the maximised one: the window is maximised, or the Full Screen zoom
-    ''' is on outside a report page, as Mono reads that window's state back as Normal.
-    ''' </summary>
-    Private ReadOnly Property Maximised As Boolean
-        Get
-            Return WindowState = FormWindowState.Maximized Or (frmNewMatchM.mnuZoomFullScreen.Checked And Not IsMdiChild)
-        End Get
-    End Property
 
     Private Sub frmReplay_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
@@ -154,7 +144,7 @@ Partial Public Class frmReplay
             PositionButtons()
             ' A normal window grows to show the narratives, the score, the buttons and the key
             ' below the court.
-            If Not Maximised Then
+            If Not LaidOutMaximised(Me) Then
                 pnlKey.Top = pnlButtons.Top + pnlButtons.Height + 5 * cs
                 ClientSize = New Size(ClientSize.Width, IIf(pnlKey.Visible, pnlKey.Top + pnlKey.Height, pnlButtons.Top + pnlButtons.Height) + 5 * cs)
             Else
@@ -239,7 +229,7 @@ Partial Public Class frmReplay
 
         ' p1 to p6 show the balls for these outcomes, in this order.
         Dim Outcome As String = Choose(Val(CType(eventSender, Control).Name.Substring(1)), "In", "Serve Winner", "Ace", "Out", "Let", "Out Pressing")
-        DrawBall(eventArgs.Graphics, Outcome, 0, 0, IIf(Maximised, BallSize * ScaleReduceFactor, BallSize))
+        DrawBall(eventArgs.Graphics, Outcome, 0, 0, IIf(LaidOutMaximised(Me), BallSize * ScaleReduceFactor, BallSize))
 
     End Sub
 

@@ -20,7 +20,7 @@ Partial Public Class frmShotAnalyse
 
         Hglass()
         btnOptions.Enabled = False
-        Dim Maximised As Boolean = Me.WindowState = FormWindowState.Maximized Or (frmNewMatchM.mnuZoomFullScreen.Checked And Not IsMdiChild)
+        Dim Maximised As Boolean = LaidOutMaximised(Me)
 
         If mnuShowNames.Checked Then
 
