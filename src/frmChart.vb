@@ -1160,7 +1160,7 @@ Jump:
         Me.SizeGripStyle = Windows.Forms.SizeGripStyle.Show
         'Punt the report_Layout_Form procedure if it is the one doing the printing
         If ReportLayoutForm = False Then
-            If frmNewMatchM.mnuZoomFullScreen.Checked = True Then
+            If Not IsMdiChild And frmNewMatchM.mnuZoomFullScreen.Checked = True Then
                 SetZoom("Full Screen", Me)
                 ScaleForm(Me, ScaleReduceFactor, ScaleReduceFactor * cs)
                 ' The Resize handler acts only while UserClicked is true, so the state change here
@@ -1283,6 +1283,7 @@ Jump:
     Private Sub frmChart_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         'Save the size position of the form
         Try
+            pnlChart.Image = Nothing
             DrawBmap.Dispose()
             DrawBmap = Nothing
         Catch

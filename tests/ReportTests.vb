@@ -126,6 +126,37 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Sub AtFullScreenChartAndShotPanelsAreNormalPanelsAndTheScoreboardKeepsItsSize()
+        Dim States As FormWindowState() = Nothing, Kept, Scoreboard As Size
+        UI(Sub()
+               StartScoring("Ivy", "Jo")
+               Handle(frmTTM, "mnuZoomFullScreen_Click")
+               Kept = frmTTM.Size
+               CallShowForm(frmTTM, "frmReport")
+               Pick(frmReportM.mnuFile, frmReportM.mnuNewLayout)
+               Pick(frmReportM.mnuEdit, frmReportM.mnuAddMatchChart)
+               Pick(frmReportM.mnuEdit, frmReportM.mnuAddShotDiag)
+               Application.DoEvents()
+               States = frmReportM.MdiChildren.Where(Function(Panel) Panel.Name <> "frmReportBackground").Select(Function(Panel) Panel.WindowState).ToArray()
+               ScoreboardTests.Answering("No", Sub() frmReportM.Close())
+               Scoreboard = frmTTM.Size
+               Handle(frmTTM, "mnuZoomMedium_Click")
+           End Sub)
+        Assert.Equal({FormWindowState.Normal, FormWindowState.Normal}, States)
+        Assert.Equal(Kept, Scoreboard)
+    End Sub
+
+    <Fact>
+    Sub AReportHoldingAChartClosesWithoutAFaultWhenItsChangesAreNotSaved()
+        UI(Sub()
+               AddPanels(Function(Report) Report.mnuAddMatchChart, 1)
+               Application.DoEvents()
+               ScoreboardTests.Answering("No", Sub() frmReportM.Close())
+               Assert.Null(frmReportM)
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub SaveAsThenSaveStoresEachPanelOnce()
         UI(Sub()
                AddPanels(Function(Report) Report.mnuAddScore, 1)

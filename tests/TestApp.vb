@@ -12,6 +12,8 @@ Friend Module TestApp
 
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private Started As Boolean
+    ''' <summary>A fault in a form's event, which Main's handler would report to the user.</summary>
+    Private Fault As Exception
     Friend ReadOnly DataFolder As String = Path.Combine(Path.GetTempPath(), "CalneRenTests" & Process.GetCurrentProcess().Id)
 
     Sub New()
@@ -42,9 +44,11 @@ Friend Module TestApp
             Work.Add(Sub()
                          Try
                              Body()
+                             If Fault IsNot Nothing Then Throw Fault
                          Catch ex As Exception
                              Failure = ex
                          End Try
+                         Fault = Nothing
                          Done.Set()
                      End Sub)
             Done.Wait()
@@ -53,6 +57,7 @@ Friend Module TestApp
     End Sub
 
     Private Sub Start()
+        AddHandler Application.ThreadException, Sub(Sender, e) Fault = e.Exception
         AppFolder = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location)
         AppName = "CalneRen"
         VersionNumber = "1.0.0"
