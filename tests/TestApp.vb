@@ -27,7 +27,7 @@ Friend Module TestApp
         UiThread.Start()
     End Sub
 
-    ''' <summary>Runs Body on the forms' thread and rethrows what it throws.</summary>
+    ''' <summary>Runs Body on the forms' thread and rethrows what it throws, or a fault in a form's event.</summary>
     Friend Sub UI(Body As Action)
         If Not Started Then
             Started = True
