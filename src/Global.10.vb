@@ -7,6 +7,7 @@ Dim frmGfx, memGfx As Graphics
 
 
 frmGfx = frm.CreateGraphics()
+If memoryImage IsNot Nothing Then memoryImage.Dispose()
 memoryImage = New Bitmap(frm.Size.Width, frm.Size.Height, frmGfx)
 memGfx = Graphics.FromImage(memoryImage)
 
@@ -18,6 +19,8 @@ BitBlt(hdcMemDC, 0, 0, frm.ClientRectangle.Width, frm.ClientRectangle.Height, hd
 
 frmGfx.ReleaseHdc(hdcWindow)
 memGfx.ReleaseHdc(hdcMemDC)
+memGfx.Dispose()
+frmGfx.Dispose()
 End Sub
 
 
