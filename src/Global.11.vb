@@ -52,9 +52,9 @@ Partial Module [Global]
 
             Case "Deuce"
                 If CommentaryAces Then
-                    ' No line break is appended, so the next entry continues on the same line.
+                    ' A single line break is appended, so the next entry starts on a new line.
                     ' Only one line is counted.
-                    Commentary &= ConvertNumberForText(CStr(CommentaryValue)) & " " & GetResString("Deuce this game")
+                    Commentary &= ConvertNumberForText(CStr(CommentaryValue)) & " " & GetResString("Deuce this game") & vbCrLf
                     CommentaryLines += 1S
                 End If
 
@@ -449,6 +449,7 @@ Partial Module [Global]
         If Not thisKey Is Nothing Then
             ' Does exist... retrieve the requested value
             GetKey = CStr(thisKey.GetValue(KeyName))
+            thisKey.Close()
         Else
             ' The key does not exist, return zero-length string
             GetKey = ""
