@@ -38,7 +38,10 @@ Partial Module [Global]
 				Arrow(Nothing)
 				' Answering No leaves both files as they were and returns with the normal cursor
 				' already set.
-				If MsgBox(GetResString("A File for this Player Profile already exists, do you want to overwrite it?") & vbNewLine & vbNewLine & Chr(34) & PlayerProfileFileName & Chr(34), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical) = MsgBoxResult.No Then Exit Sub
+				If MsgBox(GetResString("A File for this Player Profile already exists, do you want to overwrite it?") & vbNewLine & vbNewLine & Chr(34) & PlayerProfileFileName & Chr(34), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical) = MsgBoxResult.No Then
+					PlayerProfileFileName = ProfileFile
+					Exit Sub
+				End If
 				File.Delete(PlayerProfileFileName)
 			End If
 			
