@@ -260,8 +260,8 @@ Partial Module [Global]
             ' The form is grown first, so the centring below cannot give negative offsets on this
             ' path.
             If .Width > frm.ClientSize.Width Or .Height > frm.ClientSize.Height Then
-                NewSize.Width = .Width
-                NewSize.Height = .Height
+                NewSize.Width = Math.Max(.Width, frm.ClientSize.Width)
+                NewSize.Height = Math.Max(.Height, frm.ClientSize.Height)
                 frm.ClientSize = NewSize
             End If
             ' This centres horizontally; for example, client width 800 and panel width 300 give
@@ -509,10 +509,13 @@ Partial Module [Global]
     End Function
     Public Sub DrawRacket(e As System.Windows.Forms.PaintEventArgs)
 
-        Dim Racket As New Bitmap(GetResImage("racket70@2x.png"))
+        Dim ResImage As Image = GetResImage("racket70@2x.png")
+        Dim Racket As New Bitmap(ResImage)
         ' For example, cs = 1 and cf = 1.5 give 28.5 x 48, which Rectangle rounds to 28 x 48.
         Dim Dest As New Rectangle(0, 0, 19 * cs * cf, 32 * cs * cf)
         e.Graphics.DrawImage(Racket, Dest, 0, 0, Racket.Width, Racket.Height, GraphicsUnit.Pixel, imageAttr)
+        Racket.Dispose()
+        ResImage.Dispose()
         Racket = Nothing
         Dest = Nothing
     End Sub
