@@ -52,7 +52,7 @@ Partial Module [Global]
                 s = DefaultsReader.ReadLine()
                 ' A blank line ends processing of the defaults file, so any entries after it are
                 ' never added.
-                If s = "" Then Exit Sub
+                If s = "" Then Exit While
                 sa = Split(s, ",")
                 ' These types can hold several entries, so they are matched on type and first
                 ' value; every other type is matched on type alone and added only if it has no
