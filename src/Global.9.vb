@@ -392,6 +392,7 @@ Partial Module [Global]
             ' Any failure, including a missing file or a short line, returns "" rather than
             ' raising.
             TempString = ""
+            If sr IsNot Nothing Then sr.Close()
         End Try
 
         Return TempString
@@ -421,6 +422,7 @@ Partial Module [Global]
         ValueExists = False
         ' The file must already exist. OpenText throws otherwise, and nothing here catches it.
         sr = IO.File.OpenText(FileName)
+        Try
         Do While sr.Peek <> -1
             s = sr.ReadLine()
             sa = Split(s, ",")
@@ -454,9 +456,11 @@ Partial Module [Global]
             End If
 
         Loop
+        Finally
         ' The reader must be closed before CreateText reopens the same path for writing, or the
         ' file is still held open.
         sr.Close()
+        End Try
 
         ' CreateText truncates the file, and the rebuilt text replaces it completely.
         sw = IO.File.CreateText(FileName)
