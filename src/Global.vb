@@ -613,7 +613,7 @@ Partial Module [Global]
         'Check ok for player names etc because _ , < > / \ are not allowed
         Select Case TextType
             Case "Name"
-                CheckText.Replace(vbCrLf, "")
+                CheckText = CheckText.Replace(vbCrLf, "")
                 If InStr(CheckText, "_") <> 0 Or InStr(CheckText, ",") <> 0 Or InStr(CheckText, "¬") <> 0 Or InStr(CheckText, "/") <> 0 Or InStr(CheckText, "\") <> 0 Or InStr(CheckText, "<") <> 0 Or InStr(CheckText, ">") <> 0 Or InStr(CheckText, ";") <> 0 Then
                     MessageBox.Show("Text cannot contain '_,¬/\<>;' characters", AppName, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                     ValidText = False
@@ -622,7 +622,7 @@ Partial Module [Global]
                 End If
 
             Case "Setting"
-                CheckText.Replace(vbCrLf, "")
+                CheckText = CheckText.Replace(vbCrLf, "")
                 ' Settings are read back with Split on ",", so a comma would break the value into
                 ' extra fields.
                 If InStr(CheckText, ",") <> 0 Then
@@ -641,7 +641,7 @@ Partial Module [Global]
                 End If
 
             Case "Integer"
-                CheckText.Replace(vbCrLf, "")
+                CheckText = CheckText.Replace(vbCrLf, "")
                 ' Needs at least one digit and nothing else, so empty text, signs, spaces and
                 ' decimals all fail. There is no upper bound, so values beyond the range of Short
                 ' still pass.
