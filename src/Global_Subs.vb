@@ -62,6 +62,7 @@ Partial Module [Global]
 
         If Not im Is Nothing Then
             g.DrawImage(im, d, 0, 0, im.Width, im.Height, GraphicsUnit.Pixel, imageAttr)
+            im.Dispose()
             im = Nothing
             d = Nothing
         End If
@@ -265,6 +266,9 @@ Partial Module [Global]
             g.DrawLine(p, netline, netpoleleft, netline, netpoleright)
 
         End If
+
+        p.Dispose()
+        sb.Dispose()
 
     End Sub
 
