@@ -7,6 +7,9 @@ Partial Class frmChart
 		InitializeComponent()
 	End Sub
 	Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing AndAlso components IsNot Nothing Then
+			components.Dispose()
+		End If
 		MyBase.Dispose(Disposing)
 	End Sub
 	'Required by the Windows Form Designer
