@@ -57,7 +57,7 @@ Partial Public Class frmGraphical
     Private Sub DrawRacket()
         imgServer.Hide()
         ScaleImage(imgServer, 15, 32)
-        imgServer.Location = New Point(ClickLocation.X - imgServer.Width / 2, ClickLocation.Y - imgServer.Width / 2)
+        imgServer.Location = New Point(ClickLocation.X - imgServer.Width / 2, ClickLocation.Y - imgServer.Height / 2)
         imgServer.Show()
     End Sub
     Private Function ServerNearEnd() As Boolean
@@ -119,7 +119,7 @@ Partial Public Class frmGraphical
         UpdateLine("Court View", "0", "", False, "")
         mnuCourtEndOn.Checked = True
         mnuCourtSideOn.Checked = False
-        btnOptions.Left = CInt(5 * cs + co * cw)
+        btnOptions.Left = CInt(5 * cs + co)
         btnOptions.Top = netline - btnOptions.Height / 2
         lblStatus.Show()
         btnOptions.Show()
@@ -503,6 +503,8 @@ Partial Public Class frmGraphical
                 e.Graphics.DrawString(lblPlayerT, TextBoxFontBold9, whiteBrush, CourtHeight - StringFont.Height - (3 * cs), (CourtWidth - CTSizeT.Width) / 2 + co, strFormat)
                 e.Graphics.DrawString(lblPlayerO, TextBoxFontBold9, whiteBrush, 1 * cs, (CourtWidth - CTSizeO.Width) / 2 + co, strFormat)
             End If
+            strFormat.Dispose()
         End If
+        whiteBrush.Dispose()
     End Sub
 End Class
