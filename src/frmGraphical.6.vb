@@ -375,6 +375,7 @@ Partial Public Class frmGraphical
         End If
         If Bmp IsNot Nothing Then
             e.Graphics.DrawImage(Bmp, DestRect, 0, 0, Bmp.Width, Bmp.Height, GraphicsUnit.Pixel, imageAttr)
+            Bmp.Dispose()
             Bmp = Nothing
         End If
     End Sub
