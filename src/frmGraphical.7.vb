@@ -583,11 +583,12 @@ Partial Public Class frmGraphical
         'Then reset the screen colours - on the fly
         If mnuBW.Checked Then
             ' Leaving black-and-white mode restores the colours saved before it was switched on,
-            ' in both forms.
+            ' and clears the mode's tick on the scoreboard and the new-match screen too.
             FormColour = SavedFormColour
             LabelColour = SavedLabelColour
             LineColour = SavedLineColour
             mnuBW.Checked = False
+            frmTTM.mnuBW.Checked = False
             frmNewMatchM.mnuBW.Checked = False
         End If
 

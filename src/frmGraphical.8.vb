@@ -123,6 +123,7 @@ Partial Public Class frmGraphical
             LabelColour = SavedLabelColour
             LineColour = SavedLineColour
             mnuBW.Checked = False
+            frmTTM.mnuBW.Checked = False
             frmNewMatchM.mnuBW.Checked = False
         End If
         ' Portrait is true only for the SetZoom call and is set back to False afterwards. frmTTM's
