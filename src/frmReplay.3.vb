@@ -278,31 +278,33 @@ Partial Public Class frmReplay
 
                     If mnuShowComments.Checked = True Then
                         If CurrentCommentT.Trim <> "" Or CurrentCommentO.Trim <> "" Then
+                            Using CommentBrush As New SolidBrush(lblComment.ForeColor)
                             If sa(1).Substring(0, 1) = "T" And TNearEndTmp Then 'T comment
 
                                 ' Each redraw fills the whole band before writing the accumulated
                                 ' team text, covering earlier text. The near-end player's band
                                 ' ends at two thirds of the court height, and the far-end player's
                                 ' band starts at one third.
-                                g.FillRectangle(New SolidBrush(Color.Wheat), CInt(co), CInt((CourtHeight * 0.6666666666666666) - lblTimeNow.Height), CourtWidth, lblTimeNow.Height)
-                                g.DrawString(CurrentCommentT, StringFont, New SolidBrush(lblComment.ForeColor), co, CSng((CourtHeight * 0.6666666666666666) - lblTimeNow.Height))
+                                g.FillRectangle(Brushes.Wheat, CInt(co), CInt((CourtHeight * 0.6666666666666666) - lblTimeNow.Height), CourtWidth, lblTimeNow.Height)
+                                g.DrawString(CurrentCommentT, StringFont, CommentBrush, co, CSng((CourtHeight * 0.6666666666666666) - lblTimeNow.Height))
 
                             ElseIf sa(1).Substring(0, 1) = "O" And TNearEndTmp = False Then 'O comment
 
-                                g.FillRectangle(New SolidBrush(Color.Wheat), CInt(co), CInt((CourtHeight * 0.6666666666666666) - lblTimeNow.Height), CourtWidth, lblTimeNow.Height)
-                                g.DrawString(CurrentCommentO, StringFont, New SolidBrush(lblComment.ForeColor), co, CSng((CourtHeight * 0.6666666666666666) - lblTimeNow.Height))
+                                g.FillRectangle(Brushes.Wheat, CInt(co), CInt((CourtHeight * 0.6666666666666666) - lblTimeNow.Height), CourtWidth, lblTimeNow.Height)
+                                g.DrawString(CurrentCommentO, StringFont, CommentBrush, co, CSng((CourtHeight * 0.6666666666666666) - lblTimeNow.Height))
 
                             ElseIf sa(1).Substring(0, 1) = "O" Then 'O comment
 
-                                g.FillRectangle(New SolidBrush(Color.Wheat), CInt(co), CInt(CourtHeight / 3), CourtWidth, lblTimeNow.Height)
-                                g.DrawString(CurrentCommentO, StringFont, New SolidBrush(lblComment.ForeColor), co, CSng(CourtHeight / 3))
+                                g.FillRectangle(Brushes.Wheat, CInt(co), CInt(CourtHeight / 3), CourtWidth, lblTimeNow.Height)
+                                g.DrawString(CurrentCommentO, StringFont, CommentBrush, co, CSng(CourtHeight / 3))
 
                             Else
 
-                                g.FillRectangle(New SolidBrush(Color.Wheat), CInt(co), CInt(CourtHeight / 3), CourtWidth, lblTimeNow.Height)
-                                g.DrawString(CurrentCommentT, StringFont, New SolidBrush(lblComment.ForeColor), co, CSng(CourtHeight / 3))
+                                g.FillRectangle(Brushes.Wheat, CInt(co), CInt(CourtHeight / 3), CourtWidth, lblTimeNow.Height)
+                                g.DrawString(CurrentCommentT, StringFont, CommentBrush, co, CSng(CourtHeight / 3))
 
                             End If
+                            End Using
 
                         End If
 
@@ -574,7 +576,7 @@ Partial Public Class frmReplay
                                                 If sa(3) = "First Serve" Then sa(3) = "Serve" ' Ditch the "First" part
 
 
-                                                CurrentReturnNarrative = GetResString(sa(2)) & vbNewLine & GetResString(sa(3))
+                                                CurrentServeNarrative = GetResString(sa(2)) & vbNewLine & GetResString(sa(3)) & vbNewLine
                                                 lblServeNarrative.Text = GetResString(sa(2)) & " " & GetResString(sa(3))
 
                                                 Select Case sa(1)
@@ -661,7 +663,7 @@ Partial Public Class frmReplay
                                                 Else
                                                     StartPoint.Y = CourtHeight * 0.2 + (20 * cs)
                                                 End If
-                                                StartPointHistory.X = CourtWidth / 2 - 15 * cs
+                                                StartPoint.X = CourtWidth / 2 - 15 * cs + co
 
                                                 EndPoint = StartPoint
 
