@@ -101,7 +101,10 @@ Partial Public Class frmReplay
             SetFormSize(Me, LaidOutMaximised(Me))
             ' The bitmap is rebuilt after SetFormSize so it matches the new court size, with co
             ' added on each side.
-            DrawBmap = New Bitmap(CInt(CourtWidth + 2 * co), CInt(Fix(CourtHeight)), Me.CreateGraphics)
+            If DrawBmap IsNot Nothing Then DrawBmap.Dispose()
+            Using g As Graphics = Me.CreateGraphics
+                DrawBmap = New Bitmap(CInt(CourtWidth + 2 * co), CInt(Fix(CourtHeight)), g)
+            End Using
             btnOptions.Top = CourtHeight / 2 - btnOptions.Height / 2 * ch
             btnOptions.Left = (5 * cs + co) * cw
             DoLoad = True : Me.Invalidate()

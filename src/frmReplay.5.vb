@@ -135,7 +135,10 @@ Partial Public Class frmReplay
             ' DrawPoint appends to the narrative labels and shows the serve marker again.
             lblServeNarrative.Text = "" : lblReturnNarrative.Text = "" : lblShotNarrative.Text = ""
             Ball.Hide()
-            DrawBmap = New Bitmap(CInt(CourtWidth + 2 * co), CInt(CourtHeight), Me.CreateGraphics)
+            If DrawBmap IsNot Nothing Then DrawBmap.Dispose()
+            Using FormGraphics As Graphics = Me.CreateGraphics
+                DrawBmap = New Bitmap(CInt(CourtWidth + 2 * co), CInt(CourtHeight), FormGraphics)
+            End Using
             Dim g As Graphics = Graphics.FromImage(DrawBmap)
             DrawCourt(g, True)
             SetGraphicsQuality(g)
