@@ -110,6 +110,10 @@ Partial Public Class frmReplay
     End Sub
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If components IsNot Nothing Then components.Dispose()
+            If ShotPen IsNot Nothing Then ShotPen.Dispose()
+        End If
         MyBase.Dispose(disposing)
     End Sub
 End Class
