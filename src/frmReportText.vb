@@ -249,7 +249,7 @@ Public Class frmReportText
             TitleFont = FormatParams(ArrayStart)
             ' Size is stored divided by cs and multiplied back here, e.g. a stored 10 with cs 1.5
             ' shows as 15 point.
-            TitleSize = CSng(Val(FormatParams(ArrayStart + 1).Replace(".", DecimalSeparator)))
+            TitleSize = CSng(Val(FormatParams(ArrayStart + 1)))
             ' Style is stored with "-" in place of "," because commas separate fields. "Bold-
             ' Italic" becomes "Bold, Italic", which Enum.Parse reads as combined flags.
             TitleStyleString = Replace(FormatParams(ArrayStart + 2), "-", ",")
