@@ -34,6 +34,9 @@ Partial Public Class frmShotAnalyse
 
     'Form overrides dispose to clean up the component list.
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            ShotPen.Dispose()
+        End If
         MyBase.Dispose(disposing)
     End Sub
 
