@@ -616,6 +616,8 @@ Partial Public Class frmShotAnalyse
 			' shown, so it is above zero. With ShowAllServeCounts on, t1 can be 0, and CInt of 0 /
 			' 0 (NaN) raises an OverflowException. As a Short, a total above 32767 also overflows.
 			Dim t1 As Short
+			' One brush serves every label below and is released after the last one.
+			Dim labelBrush As New SolidBrush(LabelColour)
 
 			' Each label is drawn only when its own count is nonzero. CInt rounds half to even, so
 			' 3 of 8 (37.5) shows 38% and 5 of 8 (62.5) shows 62%.
@@ -642,7 +644,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineleft + (centreline - sidelineleft) / 2 - txtwidthf / 2
 				ys = netline + (servelinefar - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			' This starts the second serve group, whose total is ServeCDVolley2 plus the CC, CDBA
@@ -670,7 +672,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = centreline + (sidelineright - centreline) / 2 - txtwidthf / 2
 				ys = netline + (servelinenear - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeCDF3 <> 0 Or ShowAllServeCounts Then
@@ -696,7 +698,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineleft + (centreline - sidelineleft) / 2 - txtwidthf / 2
 				ys = servelinefar - txtHeightf - howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeCCFH <> 0 Or ShowAllServeCounts Then
@@ -722,7 +724,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = centreline + (sidelineright - centreline) / 2 - txtwidthf / 2
 				ys = servelinenear + howbig + howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeCDBH <> 0 Or ShowAllServeCounts Then
@@ -755,7 +757,7 @@ Partial Public Class frmShotAnalyse
 
 				'centre the text in position
 				ys = netline + (servelinefar - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeCCBH <> 0 Or ShowAllServeCounts Then
@@ -786,7 +788,7 @@ Partial Public Class frmShotAnalyse
 
 				'centre the text in position
 				ys = netline + (servelinenear - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeCDVolley <> 0 Or ShowAllServeCounts Then
@@ -817,7 +819,7 @@ Partial Public Class frmShotAnalyse
 					xs = Me.ClientSize.Width - txtwidthf
 				End If
 				ys = netline + (servelinefar - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeCCTotal <> 0 Or ShowAllServeCounts Then
@@ -847,7 +849,7 @@ Partial Public Class frmShotAnalyse
 					xs = Me.ClientSize.Width - txtwidthf
 				End If
 				ys = netline + (servelinenear - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeCDF <> 0 Or ShowAllServeCounts Then
@@ -873,7 +875,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineleft + (centreline - sidelineleft) / 2 - txtwidthf / 2
 				ys = netline + howbig + howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeCDBA <> 0 Or ShowAllServeCounts Then
@@ -899,7 +901,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineright + (centreline - sidelineright) / 2 - txtwidthf / 2
 				ys = netline - txtHeightf - howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeCDF2 <> 0 Or ShowAllServeCounts Then
@@ -925,7 +927,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineright + (centreline - sidelineright) / 2 - txtwidthf / 2
 				ys = baselinenear - txtHeightf - howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeCDBA2 <> 0 Or ShowAllServeCounts Then
@@ -951,7 +953,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineleft + (centreline - sidelineleft) / 2 - txtwidthf / 2
 				ys = baselinefar + howbig + howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			' The ad-side groups repeat the deuce layout with sidelineleft and sidelineright
@@ -979,7 +981,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineright + (centreline - sidelineright) / 2 - txtwidthf / 2
 				ys = netline + (servelinefar - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeAdVolley2 <> 0 Or ShowAllServeCounts Then
@@ -1005,7 +1007,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = centreline + (sidelineleft - centreline) / 2 - txtwidthf / 2
 				ys = netline + (servelinenear - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeAdF3 <> 0 Or ShowAllServeCounts Then
@@ -1031,7 +1033,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineright + (centreline - sidelineright) / 2 - txtwidthf / 2
 				ys = servelinefar - txtHeightf - howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeAFFH <> 0 Or ShowAllServeCounts Then
@@ -1057,7 +1059,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = centreline + (sidelineleft - centreline) / 2 - txtwidthf / 2
 				ys = servelinenear + howbig + howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeAdBH <> 0 Or ShowAllServeCounts Then
@@ -1088,7 +1090,7 @@ Partial Public Class frmShotAnalyse
 
 				'centre the text in position
 				ys = netline + (servelinefar - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeAFBH <> 0 Or ShowAllServeCounts Then
@@ -1119,7 +1121,7 @@ Partial Public Class frmShotAnalyse
 
 				'centre the text in position
 				ys = netline + (servelinenear - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeAdVolley <> 0 Or ShowAllServeCounts Then
@@ -1149,7 +1151,7 @@ Partial Public Class frmShotAnalyse
 					xs = Me.ClientSize.Width - txtwidthf
 				End If
 				ys = netline + (servelinefar - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeAFTotal <> 0 Or ShowAllServeCounts Then
@@ -1179,7 +1181,7 @@ Partial Public Class frmShotAnalyse
 					xs = Me.ClientSize.Width - txtwidthf
 				End If
 				ys = netline + (servelinenear - netline) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeAdF <> 0 Or ShowAllServeCounts Then
@@ -1205,7 +1207,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineright + (centreline - sidelineright) / 2 - txtwidthf / 2
 				ys = netline + howbig + howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeAdBA <> 0 Or ShowAllServeCounts Then
@@ -1231,7 +1233,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineleft + (centreline - sidelineleft) / 2 - txtwidthf / 2
 				ys = netline - txtHeightf - howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeAdF2 <> 0 Or ShowAllServeCounts Then
@@ -1257,7 +1259,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineleft + (centreline - sidelineleft) / 2 - txtwidthf / 2
 				ys = baselinenear - txtHeightf - howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ServeAdBA2 <> 0 Or ShowAllServeCounts Then
@@ -1283,7 +1285,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = sidelineright + (centreline - sidelineright) / 2 - txtwidthf / 2
 				ys = baselinefar + howbig + howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			' The rally groups each have five counters and do not include serves.
@@ -1310,7 +1312,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = centreline - txtwidthf / 2
 				ys = servelinefar + (baselinefar - servelinefar) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ShotCDVolley2 <> 0 Or ShowAllServeCounts Then
@@ -1336,7 +1338,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = centreline - txtwidthf / 2
 				ys = servelinenear + (baselinenear - servelinenear) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ShotAFLob <> 0 Or ShowAllServeCounts Then
@@ -1362,7 +1364,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = centreline - txtwidthf / 2
 				ys = baselinefar - txtHeightf - howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ShotCDFH <> 0 Or ShowAllServeCounts Then
@@ -1388,7 +1390,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = centreline - txtwidthf / 2
 				ys = baselinenear + howbig + howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ShotAFBH <> 0 Or ShowAllServeCounts Then
@@ -1422,7 +1424,7 @@ Partial Public Class frmShotAnalyse
 					xs = Me.ClientSize.Width - txtwidthf
 				End If
 				ys = servelinefar + (baselinefar - servelinefar) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ShotCDTotal <> 0 Or ShowAllServeCounts Then
@@ -1456,7 +1458,7 @@ Partial Public Class frmShotAnalyse
 					xs = Me.ClientSize.Width - txtwidthf
 				End If
 				ys = servelinenear + (baselinenear - servelinenear) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ShotAFFH <> 0 Or ShowAllServeCounts Then
@@ -1492,7 +1494,7 @@ Partial Public Class frmShotAnalyse
 				End If
 
 				ys = servelinefar + (baselinefar - servelinefar) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ShotCDBH <> 0 Or ShowAllServeCounts Then
@@ -1526,7 +1528,7 @@ Partial Public Class frmShotAnalyse
 				End If
 
 				ys = servelinenear + (baselinenear - servelinenear) / 2 - txtHeightf / 2
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ShotAFTotal <> 0 Or ShowAllServeCounts Then
@@ -1552,7 +1554,7 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = centreline - txtwidthf / 2
 				ys = netline + howbig + howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
 			If ShotCDBA <> 0 Or ShowAllServeCounts Then
@@ -1578,9 +1580,10 @@ Partial Public Class frmShotAnalyse
 				'centre the text in position
 				xs = centreline - txtwidthf / 2
 				ys = netline - txtHeightf - howbig
-				g.DrawString(s, stringFont, New SolidBrush(LabelColour), xs, ys)
+				g.DrawString(s, stringFont, labelBrush, xs, ys)
 			End If
 
+			labelBrush.Dispose()
 		End If
 
 	End Sub
