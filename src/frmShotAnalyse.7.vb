@@ -574,12 +574,14 @@ Partial Class frmShotAnalyse
 		Invalidate()
 		' The court and shots are drawn at once on a new Graphics object, without waiting for
 		' Paint. No paint arguments are passed to LoadShots.
-		DrawCourt(Me.CreateGraphics, True)
-		If DoLoad Then
-			LoadShots(Nothing, True)
-		Else
-			If Not DrawBmap Is Nothing Then Me.CreateGraphics.DrawImage(DrawBmap, 0, 0)
-		End If
+		Using g As System.Drawing.Graphics = Me.CreateGraphics
+			DrawCourt(g, True)
+			If DoLoad Then
+				LoadShots(Nothing, True)
+			Else
+				If Not DrawBmap Is Nothing Then g.DrawImage(DrawBmap, 0, 0)
+			End If
+		End Using
 	End Sub
 	
 	Private Sub chkPlayerT_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkPlayerT.Click
