@@ -182,5 +182,5 @@ Partial Public Class frmShotAnalyse
     ''' point named here; hmod and flags cross as 32-bit values. It is Public, so other code can
     ''' call it through this form.
     ''' </summary>
-    Public Declare Auto Function PlaySoundW Lib "winmm.dll" (ByRef name As String, ByVal hmod As Integer, ByVal flags As Integer) As Integer
+    Public Declare Auto Function PlaySoundW Lib "winmm.dll" (ByVal name As String, ByVal hmod As Integer, ByVal flags As Integer) As Integer
 End Class
