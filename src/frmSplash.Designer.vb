@@ -2,6 +2,9 @@
 	Inherits System.Windows.Forms.Form
 
 	Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+		If disposing AndAlso components IsNot Nothing Then
+			components.Dispose()
+		End If
 		MyBase.Dispose(disposing)
 	End Sub
 
