@@ -314,7 +314,7 @@ Partial Public Class frmStats
                                     ' Only shots whose scaled depth lies strictly between the two
                                     ' service lines count as net approaches. Any other outcome
                                     ' there counts as an approach lost.
-                                    If CDbl(sa(5)) > servelinefar And CDbl(sa(5)) < servelinenear Then
+                                    If sa(5) <> "" AndAlso CDbl(sa(5)) > servelinefar AndAlso CDbl(sa(5)) < servelinenear Then
                                         If sa(6) = "Winner" Or sa(6) = "Forcing Error" Or sa(6) = "Passing Shot" Or sa(6) = "Forcing Volley Error" Or sa(6) = "Net-Cord" Or sa(6) = "Net Cord" Then
                                             Select Case sa(1)
                                                 Case "T", "T1" : ApproachesWonT += 1
