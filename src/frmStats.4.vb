@@ -112,19 +112,19 @@ Partial Public Class frmStats
                 ' The errors are double faults, unforced errors and pressing errors. With 30
                 ' winning plays, 20 errors and 60 + 50 points the result is 10 / 110, shown as
                 ' "9.1%".
-                lblAggressiveMarginAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 - (DoubleFaultsT + UnforcedErrorsT + PressingErrorsT + DoubleFaultsT2 + UnforcedErrorsT2 + PressingErrorsT2)) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 - (DoubleFaultsT + UnforcedErrorsT + PressingErrorsT + DoubleFaultsT2 + UnforcedErrorsT2 + PressingErrorsT2)) / (TotPointsWonT + TotPointsWonO), "##0.0%")
                 ' Aggressive points played are winning plays plus pressing errors over all points
                 ' in the combined mode. With 30 + 5 over 110 the label shows "31.8%".
-                lblAggressivePointsPlayedAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
                 ' This is the success rate of forcing play: winning plays over winning plays plus
                 ' pressing errors. With 12 winning plays and 4 pressing errors the result is 12 /
                 ' 16, shown as "75.0%". The label is made visible only when mnuShowPressingErrors
                 ' is checked.
-                lblSuccessForcingAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2) / (AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2), "##0.0%")
+                If AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2 Then lblSuccessForcingAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2) / (AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2), "##0.0%")
 
                 ' Match quality pools the winning plays of both sides and both sets and divides by
                 ' all points won. It is filled and shown only in the combined "T" and "O" modes.
-                lblMatchQualityAMOT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblMatchQualityAMOT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
                 lblMatchQualityAMOT.Show()
                 lblMatchQualityAM.Show()
             ' "T1" uses the T counters alone, and "T2" below uses the T2 counters alone.
@@ -179,11 +179,11 @@ Partial Public Class frmStats
                 ' The single-set margin divides by half the match points. With 15 winning plays,
                 ' 10 errors and 60 + 50 points the result is 5 / 55, shown as "9.1%". The "##0.0%"
                 ' format multiplies by 100 and keeps one decimal.
-                lblAggressiveMarginAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT - (DoubleFaultsT + UnforcedErrorsT + PressingErrorsT)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT - (DoubleFaultsT + UnforcedErrorsT + PressingErrorsT)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
                 ' This is the same ratio over half the match points. With 15 + 5 over 55 the label
                 ' shows "36.4%".
-                lblAggressivePointsPlayedAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblSuccessForcingAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT) / (AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT Then lblSuccessForcingAMT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT) / (AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT), "##0.0%")
 
                 ' Match quality is hidden in the single-set modes.
                 lblMatchQualityAMOT.Hide()
@@ -235,9 +235,9 @@ Partial Public Class frmStats
                 lblErrorsPressingAMT.Text = PressingErrorsT2.ToString
                 lblWinningPlaysAMT.Text = (AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2).ToString
 
-                lblAggressiveMarginAMT.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 - (DoubleFaultsT2 + UnforcedErrorsT2 + PressingErrorsT2)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblAggressivePointsPlayedAMT.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblSuccessForcingAMT.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2) / (AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMT.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 - (DoubleFaultsT2 + UnforcedErrorsT2 + PressingErrorsT2)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMT.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2 Then lblSuccessForcingAMT.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2) / (AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2), "##0.0%")
 
                 lblMatchQualityAMOT.Hide()
                 lblMatchQualityAM.Hide()
@@ -291,11 +291,11 @@ Partial Public Class frmStats
 
                 ' This uses the same combined divisor as the "T" margin, over every point both
                 ' sides won.
-                lblAggressiveMarginAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 - (DoubleFaultsO + UnforcedErrorsO + PressingErrorsO + DoubleFaultsO2 + UnforcedErrorsO2 + PressingErrorsO2)) / (TotPointsWonT + TotPointsWonO), "##0.0%")
-                lblAggressivePointsPlayedAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
-                lblSuccessForcingAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 - (DoubleFaultsO + UnforcedErrorsO + PressingErrorsO + DoubleFaultsO2 + UnforcedErrorsO2 + PressingErrorsO2)) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2 Then lblSuccessForcingAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2), "##0.0%")
 
-                lblMatchQualityAMOT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblMatchQualityAMOT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
                 lblMatchQualityAM.Show()
                 lblMatchQualityAMOT.Show()
 
@@ -346,9 +346,9 @@ Partial Public Class frmStats
                 lblWinningPlaysAMT.Text = (AcesO + WinnersO + ServeWinnersO + ForcingErrorsO).ToString
 
                 ' As in "T1", the single-set margin divides by half the match points.
-                lblAggressiveMarginAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO - (DoubleFaultsO + UnforcedErrorsO + PressingErrorsO)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblAggressivePointsPlayedAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblSuccessForcingAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO) / (AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO - (DoubleFaultsO + UnforcedErrorsO + PressingErrorsO)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO Then lblSuccessForcingAMT.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO) / (AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO), "##0.0%")
 
                 lblMatchQualityAMOT.Hide()
                 lblMatchQualityAM.Hide()
@@ -398,9 +398,9 @@ Partial Public Class frmStats
                 lblErrorsPressingAMT.Text = PressingErrorsO2.ToString
                 lblWinningPlaysAMT.Text = (AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2).ToString
 
-                lblAggressiveMarginAMT.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 - (DoubleFaultsO2 + UnforcedErrorsO2 + PressingErrorsO2)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblAggressivePointsPlayedAMT.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblSuccessForcingAMT.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMT.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 - (DoubleFaultsO2 + UnforcedErrorsO2 + PressingErrorsO2)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMT.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2 Then lblSuccessForcingAMT.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2), "##0.0%")
 
                 lblMatchQualityAMOT.Hide()
                 lblMatchQualityAM.Hide()
@@ -488,10 +488,10 @@ Partial Public Class frmStats
                 lblWinningPlaysAMO.Text = (AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2).ToString
 
                 ' Same as Col1 "T": the divisor is every point won by both sides.
-                lblAggressiveMarginAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 - (DoubleFaultsT + UnforcedErrorsT + PressingErrorsT + DoubleFaultsT2 + UnforcedErrorsT2 + PressingErrorsT2)) / (TotPointsWonT + TotPointsWonO), "##0.0%")
-                lblAggressivePointsPlayedAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
-                lblSuccessForcingAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2) / (AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2), "##0.0%")
-                lblMatchQualityAMOT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 - (DoubleFaultsT + UnforcedErrorsT + PressingErrorsT + DoubleFaultsT2 + UnforcedErrorsT2 + PressingErrorsT2)) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2 Then lblSuccessForcingAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2) / (AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblMatchQualityAMOT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
                 lblMatchQualityAM.Show()
                 lblMatchQualityAMOT.Show()
             Case "T1"
@@ -540,9 +540,9 @@ Partial Public Class frmStats
                 lblWinningPlaysAMO.Text = (AcesT + WinnersT + ServeWinnersT + ForcingErrorsT).ToString
 
                 ' Same as Col1 "T1": the divisor is half the match points.
-                lblAggressiveMarginAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT - (DoubleFaultsT + UnforcedErrorsT + PressingErrorsT)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblAggressivePointsPlayedAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblSuccessForcingAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT) / (AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT - (DoubleFaultsT + UnforcedErrorsT + PressingErrorsT)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT Then lblSuccessForcingAMO.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT) / (AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + PressingErrorsT), "##0.0%")
 
                 lblMatchQualityAMOT.Hide()
                 lblMatchQualityAM.Hide()
@@ -591,9 +591,9 @@ Partial Public Class frmStats
                 lblErrorsPressingAMO.Text = PressingErrorsT2.ToString
                 lblWinningPlaysAMO.Text = (AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2).ToString
 
-                lblAggressiveMarginAMO.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 - (DoubleFaultsT2 + UnforcedErrorsT2 + PressingErrorsT2)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblAggressivePointsPlayedAMO.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblSuccessForcingAMO.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2) / (AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMO.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 - (DoubleFaultsT2 + UnforcedErrorsT2 + PressingErrorsT2)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMO.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2 Then lblSuccessForcingAMO.Text = Format((AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2) / (AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + PressingErrorsT2), "##0.0%")
 
                 lblMatchQualityAMOT.Hide()
                 lblMatchQualityAM.Hide()
@@ -643,12 +643,12 @@ Partial Public Class frmStats
                 lblErrorsPressingAMO.Text = (PressingErrorsO + PressingErrorsO2).ToString
                 lblWinningPlaysAMO.Text = (AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2).ToString
 
-                lblAggressiveMarginAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 - (DoubleFaultsO + UnforcedErrorsO + PressingErrorsO + DoubleFaultsO2 + UnforcedErrorsO2 + PressingErrorsO2)) / (TotPointsWonT + TotPointsWonO), "##0.0%")
-                lblAggressivePointsPlayedAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
-                lblSuccessForcingAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 - (DoubleFaultsO + UnforcedErrorsO + PressingErrorsO + DoubleFaultsO2 + UnforcedErrorsO2 + PressingErrorsO2)) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2 Then lblSuccessForcingAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2), "##0.0%")
                 ' Match quality is recalculated here, so the result is the same whichever column
                 ' selected the combined mode.
-                lblMatchQualityAMOT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblMatchQualityAMOT.Text = Format((AcesT + WinnersT + ServeWinnersT + ForcingErrorsT + AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + AcesT2 + WinnersT2 + ServeWinnersT2 + ForcingErrorsT2 + AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (TotPointsWonT + TotPointsWonO), "##0.0%")
                 lblMatchQualityAM.Show()
                 lblMatchQualityAMOT.Show()
             Case "O1"
@@ -696,9 +696,9 @@ Partial Public Class frmStats
                 lblErrorsPressingAMO.Text = PressingErrorsO.ToString
                 lblWinningPlaysAMO.Text = (AcesO + WinnersO + ServeWinnersO + ForcingErrorsO).ToString
 
-                lblAggressiveMarginAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO - (DoubleFaultsO + UnforcedErrorsO + PressingErrorsO)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblAggressivePointsPlayedAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblSuccessForcingAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO) / (AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO - (DoubleFaultsO + UnforcedErrorsO + PressingErrorsO)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO Then lblSuccessForcingAMO.Text = Format((AcesO + WinnersO + ServeWinnersO + ForcingErrorsO) / (AcesO + WinnersO + ServeWinnersO + ForcingErrorsO + PressingErrorsO), "##0.0%")
 
                 lblMatchQualityAMOT.Hide()
                 lblMatchQualityAM.Hide()
@@ -748,9 +748,9 @@ Partial Public Class frmStats
                 lblErrorsPressingAMO.Text = PressingErrorsO2.ToString
                 lblWinningPlaysAMO.Text = (AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2).ToString
 
-                lblAggressiveMarginAMO.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 - (DoubleFaultsO2 + UnforcedErrorsO2 + PressingErrorsO2)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblAggressivePointsPlayedAMO.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
-                lblSuccessForcingAMO.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressiveMarginAMO.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 - (DoubleFaultsO2 + UnforcedErrorsO2 + PressingErrorsO2)) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If TotPointsWonT + TotPointsWonO Then lblAggressivePointsPlayedAMO.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2) / ((TotPointsWonT + TotPointsWonO) / 2), "##0.0%")
+                If AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2 Then lblSuccessForcingAMO.Text = Format((AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2) / (AcesO2 + WinnersO2 + ServeWinnersO2 + ForcingErrorsO2 + PressingErrorsO2), "##0.0%")
                 lblMatchQualityAMOT.Hide()
                 lblMatchQualityAM.Hide()
 
@@ -917,6 +917,8 @@ Partial Public Class frmStats
                 End If
 
 
+            Else
+                VScrollBar.Hide()
             End If
             pnlCustomStats.BackColor = FormColour
             pnlCustomStats.Show()
@@ -927,8 +929,8 @@ Partial Public Class frmStats
                 ' The success-of-forcing figures are shown only with mnuShowPressingErrors, since
                 ' their divisor is winning plays plus pressing errors.
                 If mnuShowPressingErrors.Checked Then
-                    lblSuccessForcingAMO.Show()
-                    lblSuccessForcingAMT.Show()
+                    If Col2 <> "" Then lblSuccessForcingAMO.Show()
+                    If Col1 <> "" Then lblSuccessForcingAMT.Show()
                     lblSuccessForcingAM.Show()
                 Else
                     lblSuccessForcingAMO.Hide()
@@ -944,6 +946,7 @@ Partial Public Class frmStats
                 pnlAggressiveMarginStats.BackColor = FormColour
                 pnlAggressiveMarginStats.Show()
                 pnlCustomStats.Hide()
+                VScrollBar.Hide()
             Else
                 ' With neither panel selected, the scroll bar and both panels are hidden, and the
                 ' header labels go behind their sibling controls.
