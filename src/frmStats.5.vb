@@ -244,7 +244,7 @@ Partial Public Class frmStats
         btnOptions.Hide()
         VScrollBar.Hide()
         Try
-            Dim Dlg As New PrintDialog
+            Using Dlg As New PrintDialog
             Dlg.UseEXDialog = True
             Dlg.UseEXDialog = True
 
@@ -254,7 +254,7 @@ Partial Public Class frmStats
                 Refresh()
                 PrintForm1.Print()
             End If
-            Dlg.Dispose()
+            End Using
         Catch
             ' Any printing failure ends here. The button is still shown again and the stats are
             ' redrawn afterwards.
