@@ -59,7 +59,7 @@ Partial Public Class frmTT
                 File.Delete(VideoExtractFileName)
             Catch ex As Exception
                 MessageBox.Show(GetResString("File in use by another program - please close it and try again."), AppName, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-                Exit Sub
+                GoTo jExit
             End Try
         End If
 
@@ -527,10 +527,10 @@ Partial Public Class frmTT
             ' Rows written before the failure stay in the file.
             MessageBox.Show(GetResString("Failure loading Video Export File, some points might not be included") & " (" & ex.Message & ")", AppName, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
         End Try
-        fr.Close()
-        Arrow(Nothing)
+        If fr IsNot Nothing Then fr.Close()
 
 jExit:
+        Arrow(Nothing)
     End Sub
 
 #End Region

@@ -40,6 +40,7 @@ Partial Public Class frmTT
         If File.Exists(GSMExtractFileName) Then
             ' Cancel leaves the existing file untouched and writes nothing.
             If MessageBox.Show(GetResString("An extract file for this match already exists, do you want to overwrite it?") & vbCrLf & vbCrLf & GSMExtractFileName, AppName, MessageBoxButtons.OKCancel, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.Cancel Then
+                Arrow(Nothing)
                 Exit Sub
             Else
                 ' If the file cannot be deleted, the export stops before anything is written.
@@ -47,6 +48,7 @@ Partial Public Class frmTT
                     System.IO.File.Delete(GSMExtractFileName)
                 Catch ex As Exception
                     MessageBox.Show(GetResString("File in use by another program - please close it and try again."), AppName, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                    Arrow(Nothing)
                     Exit Sub
                 End Try
             End If

@@ -63,7 +63,7 @@ Partial Public Class frmTT
                 Catch ex As Exception
                     MessageBox.Show(GetResString("File in use by another program - please close it and try again."), AppName, _
                             MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-                    Exit Sub
+                    GoTo ExitExport
                 End Try
             End If
         End If
@@ -306,10 +306,10 @@ Partial Public Class frmTT
         End Try
 
         'Close file
-        fr.Close()
-        Arrow(Nothing)
+        If fr IsNot Nothing Then fr.Close()
 
 ExitExport:
+        Arrow(Nothing)
     End Sub
 
     Private Sub ReNamePlayer(ByVal Player As String)
