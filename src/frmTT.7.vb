@@ -367,7 +367,7 @@ ExitExport:
                      & "," & s & "," & frmNewMatchM.txtOtherInfo.Text & ",", "", False, "")
 
             'Delete the temp match file
-            File.Delete(sMatchFileName)
+            If Not String.Equals(sMatchFileName, MatchFileName, StringComparison.OrdinalIgnoreCase) Then File.Delete(sMatchFileName)
 
             'Change player name in the settings file
             If Player = "T" Then
