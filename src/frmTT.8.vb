@@ -757,7 +757,7 @@ Partial Public Class frmTT
 
         End If
 
-        pnlAddComment.Top = (Me.ClientSize.Height - pnlAddCustomStat.Height) / 2
+        pnlAddComment.Top = (Me.ClientSize.Height - pnlAddComment.Height) / 2
         pnlAddComment.Left = 0
 
         pnlAddComment.Show()
