@@ -124,7 +124,7 @@ Partial Public Class frmTT
     ''' StringFont, so the widths stay the same. Nothing here switches them back.
     ''' </summary>
     Private Sub txtSetT1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSetO5.TextChanged, txtSetO4.TextChanged, txtSetO3.TextChanged, txtSetO2.TextChanged, txtSetO1.TextChanged, txtSetT5.TextChanged, txtSetT4.TextChanged, txtSetT3.TextChanged, txtSetT2.TextChanged, txtSetT1.TextChanged
-        If CInt(CType(sender, TextBox).Text) > 9 Then
+        If Val(CType(sender, TextBox).Text) > 9 Then
             txtSetT1.Font = StringFont
             txtSetT2.Font = StringFont
             txtSetT3.Font = StringFont
@@ -196,7 +196,7 @@ Partial Public Class frmTT
         If ReNameModeT Then
             ' A single & in a Label marks a mnemonic, so it is doubled to show it as written.
             lblPlayerT.Text = Replace(txtPlayerT.Text.Trim, "&", "&&")
-            btnPlayerT.Text = txtPlayerT.Text
+            btnPlayerT.Text = txtPlayerT.Text.Trim
         End If
     End Sub
 
