@@ -12,6 +12,15 @@ Public Class NewMatchTests
     End Sub
 
     <Fact>
+    Sub ALineBreakPastedWithANameIsLeftOutOfTheMatchFile()
+        UI(Sub()
+               Dim Lines = StartMatch("Iris" & vbCrLf, "Jill")
+               Assert.StartsWith("Match Details,Iris,Jill,", Lines(0))
+               Assert.StartsWith("Match Format,", Lines(1))
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub ADoublesMatchTakesFourPlayers()
         UI(Sub()
                StartMatch("Ann + Bea", "Cat & Dee")

@@ -5,10 +5,11 @@ Public Class ScoreboardTests
     ''' <summary>
     ''' Runs Body while a timer clicks the button of each message box the job puts up, as the user
     ''' would, after typing Typed into an input box. The boxes these jobs always show are answered,
-    ''' so none waits for a click that never comes.
+    ''' so none waits for a click that never comes. Returns how many boxes were answered.
     ''' </summary>
-    Friend Shared Sub Answering(Answer As String, Body As Action, Optional Typed As String = Nothing)
+    Friend Shared Function Answering(Answer As String, Body As Action, Optional Typed As String = Nothing) As Integer
         Dim Clicker As New System.Windows.Forms.Timer With {.Interval = 50}
+        Dim Answered As Integer
         AddHandler Clicker.Tick, Sub()
                                      For Each Box As Form In Application.OpenForms
                                          If Not Box.Modal Then Continue For
@@ -18,6 +19,7 @@ Public Class ScoreboardTests
                                          For Each Ctl As Control In Box.Controls
                                              If TypeOf Ctl Is Button AndAlso Ctl.Text.Replace("&", "") = Answer Then
                                                  GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Ctl, New Object() {EventArgs.Empty})
+                                                 Answered += 1
                                                  Exit Sub
                                              End If
                                          Next
@@ -29,7 +31,8 @@ Public Class ScoreboardTests
         Finally
             Clicker.Dispose()
         End Try
-    End Sub
+        Return Answered
+    End Function
 
     Private Shared Function Lines() As String()
         Return File.ReadAllLines(MatchFileName)

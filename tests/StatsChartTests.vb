@@ -63,6 +63,24 @@ Public Class StatsChartTests
     End Sub
 
     <Fact>
+    Sub StatisticsOfAMatchWithNoPointsOrAShotWithNoPlaceShowNoFault()
+        UI(Sub()
+               Dim Start As String() = {SampleFirstGame(0), "Start Time,10:00:00", "Server,T"}
+               OpenMatchFile(FolderName & "\Alice_Beth_NoPoints.ptf", Start)
+               Handle(frmTTM, "mnuStats_Click")
+               Assert.Equal("", frmStatsM.lblAggressiveMarginAMT.Text)
+               frmStatsM.Close()
+               ' A forehand recorded without its place, as the scoreboard's readers allow.
+               OpenMatchFile(FolderName & "\Alice_Beth_NoPlace.ptf", Start.Concat({
+                   "Shot,T,Serve,First Serve,132.67,305.33,In,85.5,130.25,,10:00:20", "Shot,O,Return,First Return,70.25,20.5,In,150.75,270.25",
+                   "Shot,T,Forehand,Drive,,,Winner,,", "Point,T,15,,10:00:30"}))
+               Assert.Equal(0, ScoreboardTests.Answering("OK", Sub() Handle(frmTTM, "mnuStats_Click")))
+               Assert.Equal("1 / 0", frmStatsM.lblWinnersT.Text)
+               frmStatsM.Close()
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub ChartTracesEveryPointOfTheMatch()
         UI(Sub()
                OpenMatch()
