@@ -423,43 +423,43 @@ Partial Module [Global]
         ' The file must already exist. OpenText throws otherwise, and nothing here catches it.
         sr = IO.File.OpenText(FileName)
         Try
-        Do While sr.Peek <> -1
-            s = sr.ReadLine()
-            sa = Split(s, ",")
-            If Trim(RecValue2) = "" Then
-                ' Every line with this type is rewritten, including duplicates and lines that had
-                ' extra fields.
-                If sa(0) = RecType Then
-                    ' This record type will have just one value but its value will need updating
-                    TempStr.Append(RecType + "," + RecValue1 + ControlChars.CrLf)
-                    ValueExists = True
-                Else
-                    TempStr.Append(s + ControlChars.CrLf)
-                End If
-            Else
-                ' Matching is on both the type and the first value. Every line must have at least
-                ' two fields here, because sa(1) is read for each one.
-                If sa(0) = RecType And sa(1) = RecValue1 Then
-                    ' This record type will have two values and one will need updating
-                    If Not Replace Then
-                        TempStr.Append(RecType + "," + RecValue1 + "," + RecValue2 + ControlChars.CrLf)
+            Do While sr.Peek <> -1
+                s = sr.ReadLine()
+                sa = Split(s, ",")
+                If Trim(RecValue2) = "" Then
+                    ' Every line with this type is rewritten, including duplicates and lines that had
+                    ' extra fields.
+                    If sa(0) = RecType Then
+                        ' This record type will have just one value but its value will need updating
+                        TempStr.Append(RecType + "," + RecValue1 + ControlChars.CrLf)
+                        ValueExists = True
                     Else
-                        ' With Replace, RecValue2 takes the place of the matched value. For
-                        ' example, ("RangeValues","1","5",True) turns "RangeValues,1,2" into
-                        ' "RangeValues,5".
-                        TempStr.Append(RecType + "," + RecValue2 + ControlChars.CrLf)
+                        TempStr.Append(s + ControlChars.CrLf)
                     End If
-                    ValueExists = True
                 Else
-                    TempStr.Append(s + ControlChars.CrLf)
+                    ' Matching is on both the type and the first value. Every line must have at least
+                    ' two fields here, because sa(1) is read for each one.
+                    If sa(0) = RecType And sa(1) = RecValue1 Then
+                        ' This record type will have two values and one will need updating
+                        If Not Replace Then
+                            TempStr.Append(RecType + "," + RecValue1 + "," + RecValue2 + ControlChars.CrLf)
+                        Else
+                            ' With Replace, RecValue2 takes the place of the matched value. For
+                            ' example, ("RangeValues","1","5",True) turns "RangeValues,1,2" into
+                            ' "RangeValues,5".
+                            TempStr.Append(RecType + "," + RecValue2 + ControlChars.CrLf)
+                        End If
+                        ValueExists = True
+                    Else
+                        TempStr.Append(s + ControlChars.CrLf)
+                    End If
                 End If
-            End If
 
-        Loop
+            Loop
         Finally
-        ' The reader must be closed before CreateText reopens the same path for writing, or the
-        ' file is still held open.
-        sr.Close()
+            ' The reader must be closed before CreateText reopens the same path for writing, or the
+            ' file is still held open.
+            sr.Close()
         End Try
 
         ' CreateText truncates the file, and the rebuilt text replaces it completely.

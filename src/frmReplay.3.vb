@@ -279,31 +279,31 @@ Partial Public Class frmReplay
                     If mnuShowComments.Checked = True Then
                         If CurrentCommentT.Trim <> "" Or CurrentCommentO.Trim <> "" Then
                             Using CommentBrush As New SolidBrush(lblComment.ForeColor)
-                            If sa(1).Substring(0, 1) = "T" And TNearEndTmp Then 'T comment
+                                If sa(1).Substring(0, 1) = "T" And TNearEndTmp Then 'T comment
 
-                                ' Each redraw fills the whole band before writing the accumulated
-                                ' team text, covering earlier text. The near-end player's band
-                                ' ends at two thirds of the court height, and the far-end player's
-                                ' band starts at one third.
-                                g.FillRectangle(Brushes.Wheat, CInt(co), CInt((CourtHeight * 0.6666666666666666) - lblTimeNow.Height), CourtWidth, lblTimeNow.Height)
-                                g.DrawString(CurrentCommentT, StringFont, CommentBrush, co, CSng((CourtHeight * 0.6666666666666666) - lblTimeNow.Height))
+                                    ' Each redraw fills the whole band before writing the accumulated
+                                    ' team text, covering earlier text. The near-end player's band
+                                    ' ends at two thirds of the court height, and the far-end player's
+                                    ' band starts at one third.
+                                    g.FillRectangle(Brushes.Wheat, CInt(co), CInt((CourtHeight * 0.6666666666666666) - lblTimeNow.Height), CourtWidth, lblTimeNow.Height)
+                                    g.DrawString(CurrentCommentT, StringFont, CommentBrush, co, CSng((CourtHeight * 0.6666666666666666) - lblTimeNow.Height))
 
-                            ElseIf sa(1).Substring(0, 1) = "O" And TNearEndTmp = False Then 'O comment
+                                ElseIf sa(1).Substring(0, 1) = "O" And TNearEndTmp = False Then 'O comment
 
-                                g.FillRectangle(Brushes.Wheat, CInt(co), CInt((CourtHeight * 0.6666666666666666) - lblTimeNow.Height), CourtWidth, lblTimeNow.Height)
-                                g.DrawString(CurrentCommentO, StringFont, CommentBrush, co, CSng((CourtHeight * 0.6666666666666666) - lblTimeNow.Height))
+                                    g.FillRectangle(Brushes.Wheat, CInt(co), CInt((CourtHeight * 0.6666666666666666) - lblTimeNow.Height), CourtWidth, lblTimeNow.Height)
+                                    g.DrawString(CurrentCommentO, StringFont, CommentBrush, co, CSng((CourtHeight * 0.6666666666666666) - lblTimeNow.Height))
 
-                            ElseIf sa(1).Substring(0, 1) = "O" Then 'O comment
+                                ElseIf sa(1).Substring(0, 1) = "O" Then 'O comment
 
-                                g.FillRectangle(Brushes.Wheat, CInt(co), CInt(CourtHeight / 3), CourtWidth, lblTimeNow.Height)
-                                g.DrawString(CurrentCommentO, StringFont, CommentBrush, co, CSng(CourtHeight / 3))
+                                    g.FillRectangle(Brushes.Wheat, CInt(co), CInt(CourtHeight / 3), CourtWidth, lblTimeNow.Height)
+                                    g.DrawString(CurrentCommentO, StringFont, CommentBrush, co, CSng(CourtHeight / 3))
 
-                            Else
+                                Else
 
-                                g.FillRectangle(Brushes.Wheat, CInt(co), CInt(CourtHeight / 3), CourtWidth, lblTimeNow.Height)
-                                g.DrawString(CurrentCommentT, StringFont, CommentBrush, co, CSng(CourtHeight / 3))
+                                    g.FillRectangle(Brushes.Wheat, CInt(co), CInt(CourtHeight / 3), CourtWidth, lblTimeNow.Height)
+                                    g.DrawString(CurrentCommentT, StringFont, CommentBrush, co, CSng(CourtHeight / 3))
 
-                            End If
+                                End If
                             End Using
 
                         End If

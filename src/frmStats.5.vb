@@ -245,15 +245,15 @@ Partial Public Class frmStats
         VScrollBar.Hide()
         Try
             Using Dlg As New PrintDialog
-            Dlg.UseEXDialog = True
-            Dlg.UseEXDialog = True
+                Dlg.UseEXDialog = True
+                Dlg.UseEXDialog = True
 
-            If (Dlg.ShowDialog() = DialogResult.OK) Then
-                ' Without this, PrintForm1 ignores the printer chosen in the dialog.
-                PrintForm1.PrinterSettings = Dlg.PrinterSettings 'Need to include this line when calling Print
-                Refresh()
-                PrintForm1.Print()
-            End If
+                If (Dlg.ShowDialog() = DialogResult.OK) Then
+                    ' Without this, PrintForm1 ignores the printer chosen in the dialog.
+                    PrintForm1.PrinterSettings = Dlg.PrinterSettings 'Need to include this line when calling Print
+                    Refresh()
+                    PrintForm1.Print()
+                End If
             End Using
         Catch
             ' Any printing failure ends here. The button is still shown again and the stats are
