@@ -469,7 +469,7 @@ Partial Public Class frmGraphical
         Invalidate()
     End Sub
     Private Sub DrawLabels(ByVal e As System.Windows.Forms.PaintEventArgs)
-        Dim whiteBrush As SolidBrush
+        Dim LabelBrush As SolidBrush
         Dim CTSizeT As New SizeF()
         Dim CTSizeO As New SizeF()
         'measure the height of the string
@@ -477,17 +477,17 @@ Partial Public Class frmGraphical
         CTSizeO = e.Graphics.MeasureString(lblPlayerO, StringFontBold)
         ' Any label colour other than white is drawn in black.
         If LabelColour.Equals(Color.White) Then
-            whiteBrush = New SolidBrush(Color.White)
+            LabelBrush = New SolidBrush(Color.White)
         Else
-            whiteBrush = New SolidBrush(Color.Black)
+            LabelBrush = New SolidBrush(Color.Black)
         End If
         If Portrait Then
             If TNearEnd Then
-                e.Graphics.DrawString(lblPlayerT, StringFontBold, whiteBrush, (CourtWidth - CTSizeT.Width) / 2 + co, CourtHeight - CTSizeT.Height - (1 * cs))
-                e.Graphics.DrawString(lblPlayerO, StringFontBold, whiteBrush, (CourtWidth - CTSizeO.Width) / 2 + co, (1 * cs))
+                e.Graphics.DrawString(lblPlayerT, StringFontBold, LabelBrush, (CourtWidth - CTSizeT.Width) / 2 + co, CourtHeight - CTSizeT.Height - (1 * cs))
+                e.Graphics.DrawString(lblPlayerO, StringFontBold, LabelBrush, (CourtWidth - CTSizeO.Width) / 2 + co, (1 * cs))
             Else
-                e.Graphics.DrawString(lblPlayerT, StringFontBold, whiteBrush, (CourtWidth - CTSizeT.Width) / 2 + co, (1 * cs))
-                e.Graphics.DrawString(lblPlayerO, StringFontBold, whiteBrush, (CourtWidth - CTSizeO.Width) / 2 + co, CourtHeight - CTSizeT.Height - (1 * cs))
+                e.Graphics.DrawString(lblPlayerT, StringFontBold, LabelBrush, (CourtWidth - CTSizeT.Width) / 2 + co, (1 * cs))
+                e.Graphics.DrawString(lblPlayerO, StringFontBold, LabelBrush, (CourtWidth - CTSizeO.Width) / 2 + co, CourtHeight - CTSizeT.Height - (1 * cs))
             End If
         Else
             ' Landscape draws the names vertically in a different font, so both strings are
@@ -497,14 +497,14 @@ Partial Public Class frmGraphical
             CTSizeT = e.Graphics.MeasureString(lblPlayerT, TextBoxFontBold9)
             CTSizeO = e.Graphics.MeasureString(lblPlayerO, TextBoxFontBold9)
             If TNearEnd Then
-                e.Graphics.DrawString(lblPlayerT, TextBoxFontBold9, whiteBrush, 1 * cs, (CourtWidth - CTSizeT.Width) / 2 + co, strFormat)
-                e.Graphics.DrawString(lblPlayerO, TextBoxFontBold9, whiteBrush, CourtHeight - StringFont.Height - (3 * cs), (CourtWidth - CTSizeO.Width) / 2 + co, strFormat)
+                e.Graphics.DrawString(lblPlayerT, TextBoxFontBold9, LabelBrush, 1 * cs, (CourtWidth - CTSizeT.Width) / 2 + co, strFormat)
+                e.Graphics.DrawString(lblPlayerO, TextBoxFontBold9, LabelBrush, CourtHeight - StringFont.Height - (3 * cs), (CourtWidth - CTSizeO.Width) / 2 + co, strFormat)
             Else
-                e.Graphics.DrawString(lblPlayerT, TextBoxFontBold9, whiteBrush, CourtHeight - StringFont.Height - (3 * cs), (CourtWidth - CTSizeT.Width) / 2 + co, strFormat)
-                e.Graphics.DrawString(lblPlayerO, TextBoxFontBold9, whiteBrush, 1 * cs, (CourtWidth - CTSizeO.Width) / 2 + co, strFormat)
+                e.Graphics.DrawString(lblPlayerT, TextBoxFontBold9, LabelBrush, CourtHeight - StringFont.Height - (3 * cs), (CourtWidth - CTSizeT.Width) / 2 + co, strFormat)
+                e.Graphics.DrawString(lblPlayerO, TextBoxFontBold9, LabelBrush, 1 * cs, (CourtWidth - CTSizeO.Width) / 2 + co, strFormat)
             End If
             strFormat.Dispose()
         End If
-        whiteBrush.Dispose()
+        LabelBrush.Dispose()
     End Sub
 End Class
