@@ -1115,8 +1115,9 @@ Jump:
             Case 99
                 mnuFit.Checked = True
                 ' Fit divides the width right of the options button, less two characters, among
-                ' all points plus two spare steps. Example: (1000 - 60 - 16) / 102 gives 9.
-                Zoom = Int((ClientSize.Width - btnOptions.Left - btnOptions.Width - FontRWidth * 2) / ((PointsT + PointsO) + 2))
+                ' all points plus two spare steps. Example: (1000 - 60 - 16) / 102 gives 9. A window
+                ' too narrow for that still gets 1, the least step that Zoom divides and scrolls by.
+                Zoom = Math.Max(1, Int((ClientSize.Width - btnOptions.Left - btnOptions.Width - FontRWidth * 2) / ((PointsT + PointsO) + 2)))
         End Select
         ' Int truncates, so each point advances by whole pixels.
         Zoom = Int(Zoom)

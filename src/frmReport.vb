@@ -531,11 +531,11 @@ Public Class frmReport
                 If frm.Name <> "frmReportBackground" Then
                     s &= frm.Name & ";"
                     ' Positions are stored relative to frmPlaceTL, so they do not depend on how
-                    ' far the client is scrolled.
-                    s &= frm.Top + OffsetY & ";"
-                    s &= frm.Left + OffsetX & ";"
-                    s &= frm.Height & ";"
-                    s &= frm.Width & ";"
+                    ' far the client is scrolled, and divided by cf, as LoadLayout multiplies them by it.
+                    s &= CInt((frm.Top + OffsetY) / cf) & ";"
+                    s &= CInt((frm.Left + OffsetX) / cf) & ";"
+                    s &= CInt(frm.Height / cf) & ";"
+                    s &= CInt(frm.Width / cf) & ";"
                     s &= ";;"
                     Select Case frm.Name
                         Case "frmReportScore"
@@ -580,7 +580,10 @@ Public Class frmReport
                             Dim frmT As frmReportText = CType(frm, frmReportText)
                             s &= EncodeKeyChars(frmT.UnProcessedText) & ";"
                             '<Font face, size, style, colour>
-                            s &= frmT.txtText.Font.Name & ";" & frmT.txtText.Font.Size.ToString & ";"
+                            ' The size is divided by cs twice, as a load multiplies it by cs in
+                            ' ProcessFormat and again when LoadForm scales the panel, and is written
+                            ' with "." for its decimal sign, which Val reads back.
+                            s &= frmT.txtText.Font.Name & ";" & (frmT.txtText.Font.Size / cs / cs).ToString.Replace(DecimalSeparator, ".") & ";"
                             ' Settings values are split on commas, so the commas in a combined
                             ' style such as "Bold, Italic" are written as "-". Nothing may put a
                             ' raw comma into the layout string.
@@ -970,8 +973,9 @@ Public Class frmReport
         s &= Replace(ReportPageSettings.PaperSize.PaperName, ",", ".") & ";"
         s &= ReportPageSettings.PaperSize.Width & ";" & ReportPageSettings.PaperSize.Height & ";"
         s &= ReportPageSettings.Landscape & ";"
-        ' Margins are stored divided by cf, matching the multiplication on load.
-        s &= (MarginL / cf).ToString & ";" & (MarginR / cf).ToString & ";" & (MarginT / cf).ToString & ";" & (MarginB / cf).ToString & ";"
+        ' Margins are stored divided by cf, matching the multiplication on load, and rounded, so
+        ' no decimal comma splits the record.
+        s &= CInt(MarginL / cf).ToString & ";" & CInt(MarginR / cf).ToString & ";" & CInt(MarginT / cf).ToString & ";" & CInt(MarginB / cf).ToString & ";"
         s &= CurrentDefault & ";"
         If Me.WindowState = FormWindowState.Maximized Then
             s &= "Maximized" & ";"

@@ -98,7 +98,7 @@ Public Class frmSettings
         If frmTTM IsNot Nothing Then frmTTM.tmrCommentary.Interval = Val(txtCommentaryDelay.Text) * 1000 + 1
 
 
-        UpdateSetting("Video Roll Times", txtVideoServeRollTime.Text, "", False)
+        UpdateSetting("Video Roll Times", Replace(txtVideoServeRollTime.Text, ",", "."), "", False)
 
         If Me.radShowScoreBreaks.Checked = True Then
             UpdateSetting("Show Score", "At Change-Of-End Breaks", "", False)

@@ -126,6 +126,43 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Sub AtAFontScaleWithADecimalCommaALayoutAndThePageMarginsComeBackAsSaved()
+        UI(Sub()
+               ' What Main takes from a screen at 125% scaling, where the decimal sign is a comma.
+               cf = 1.25
+               Dim Before = Threading.Thread.CurrentThread.CurrentCulture
+               Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+               DecimalSeparator = ","
+               Try
+                   AddPanels(Function(Report) Report.mnuAddScore, 1)
+                   Pick(frmReportM.mnuEdit, frmReportM.mnuAddFreeText)
+                   Dim Text = Function() CType(frmReportM.MdiChildren.Single(Function(Panel) Panel.Name = "frmReportText"), frmReportText).txtText
+                   Text().Text = "Notes"
+                   ScoreboardTests.Answering("OK", Sub() Pick(frmReportM.mnuFile, frmReportM.mnuSaveLayoutAs), "Scaled")
+                   Dim Loaded = frmReportM.MdiChildren.Select(Function(Panel) Panel.Name & Panel.Bounds.ToString()).ToArray()
+                   Dim Size As Single = Text().Font.Size
+                   Pick(frmReportM.mnuFile, frmReportM.mnuSaveLayout)
+                   Pick(frmReportM.mnuFile, frmReportM.mnuNewLayout)
+                   ViewPage("Scaled")
+                   Assert.Equal(Loaded, frmReportM.MdiChildren.Select(Function(Panel) Panel.Name & Panel.Bounds.ToString()).ToArray())
+                   Assert.Equal(Size, Text().Font.Size)
+                   PageSetupLeftMargin("10")
+                   ' Unlocked but unmoved, the page closes without asking to save it.
+                   Pick(frmReportM.mnuEdit, frmReportM.mnuUnlock)
+                   Assert.Equal(0, ScoreboardTests.Answering("No", Sub() frmReportM.Close()))
+                   CallShowForm(frmTTM, "frmReport")
+                   Assert.Equal("10", PageSetupLeftMargin())
+                   frmReportM.Close()
+               Finally
+                   cf = 1
+                   Threading.Thread.CurrentThread.CurrentCulture = Before
+                   DecimalSeparator = "."
+               End Try
+               DeleteSetting("Report Page Layout", "Scaled")
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub AtFullScreenChartAndShotPanelsAreNormalPanelsAndTheScoreboardKeepsItsSize()
         Dim States As FormWindowState() = Nothing, Kept, Scoreboard As Size
         UI(Sub()

@@ -85,6 +85,25 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Sub ARollTimePickedWhereTheDecimalSignIsACommaIsShownAgainAsPicked()
+        UI(Sub()
+               Dim Before = Threading.Thread.CurrentThread.CurrentCulture
+               Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+               Try
+                   OpenSettings()
+                   frmSettingsM.txtVideoServeRollTime.SelectedItem = "4,5"
+                   Handle(frmSettingsM, "btnOK_Click")
+                   OpenSettings()
+                   Assert.Equal("4,5", frmSettingsM.txtVideoServeRollTime.Text)
+                   Handle(frmSettingsM, "btnOK_Click")
+               Finally
+                   Threading.Thread.CurrentThread.CurrentCulture = Before
+               End Try
+               UpdateSetting("Video Roll Times", "5.0", "", False)
+           End Sub)
+    End Sub
+
+    <Fact>
     Sub AddingDefaultsKeepsTheKeyAndRegisteredName()
         UI(Sub()
                UpdateSetting("Registered Name", "Test Owner", "", False)
