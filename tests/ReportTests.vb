@@ -139,12 +139,13 @@ Public Class ReportTests
                    Dim Text = Function() CType(frmReportM.MdiChildren.Single(Function(Panel) Panel.Name = "frmReportText"), frmReportText).txtText
                    Text().Text = "Notes"
                    ScoreboardTests.Answering("OK", Sub() Pick(frmReportM.mnuFile, frmReportM.mnuSaveLayoutAs), "Scaled")
-                   Dim Loaded = frmReportM.MdiChildren.Select(Function(Panel) Panel.Name & Panel.Bounds.ToString()).ToArray()
+                   Dim Placed = Function() frmReportM.MdiChildren.Select(Function(Panel) Panel.Name & Panel.Bounds.ToString()).ToArray()
+                   Dim Loaded = Placed()
                    Dim Size As Single = Text().Font.Size
                    Pick(frmReportM.mnuFile, frmReportM.mnuSaveLayout)
                    Pick(frmReportM.mnuFile, frmReportM.mnuNewLayout)
                    ViewPage("Scaled")
-                   Assert.Equal(Loaded, frmReportM.MdiChildren.Select(Function(Panel) Panel.Name & Panel.Bounds.ToString()).ToArray())
+                   Assert.Equal(Loaded, Placed())
                    Assert.Equal(Size, Text().Font.Size)
                    PageSetupLeftMargin("10")
                    ' Unlocked but unmoved, the page closes without asking to save it.
